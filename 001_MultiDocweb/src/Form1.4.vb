@@ -388,6 +388,9 @@ Partial Public Class Form1
         If My.Settings.G_Rem_Size = True Then
             Me.Size = My.Settings.Size
         End If
+        v.int()
+        sav.int()
+        preset.int()
         With My.Settings
             If .G_Rem_Split = True Then
                 If My.Settings.DisplaySplited = True Then
@@ -433,9 +436,6 @@ Partial Public Class Form1
         RichTextBox1.PerformLayout()
         ' frm1 must be set before cmd runs further down, because cmd switches views through frm1.
         frm1 = Me
-        v.int()
-        sav.int()
-        preset.int()
         RichTextBox1_SelectionChanged(Nothing, Nothing)
         SplitContainer1.Panel2Collapsed = True
         FindToolStripMenuItem.Checked = False

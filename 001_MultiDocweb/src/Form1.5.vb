@@ -163,13 +163,13 @@ Partial Public Class Form1
             RichTextBox1.Text = ""
             bod = False
         End If
-        If file <> "" Then sav.var_add(t.Name, file)
 
         ' The key is the display name plus "_" and the counter; last only grows in this class, so
         ' two tabs with the same file name still get distinct keys. With the setting "Doc" and
         ' last = 3 the tab shows "Doc3.rtf" and its key is "Doc3.rtf_3".
         t.Name = name & "_" & last
         t.Text = name
+        If file <> "" Then sav.var_add(t.Name, file)
         t.Image = ImgList.Images(0)
         t.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
         AddHandler t.MouseUp, AddressOf bt_click

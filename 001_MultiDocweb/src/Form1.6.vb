@@ -4,7 +4,7 @@ Imports MultiDoc_web.TextEncode
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents Smenu_sel As System.Windows.Forms.ToolStripButton
+    Private WithEvents _Smenu_sel As System.Windows.Forms.ToolStripButton
 
     Public Sub open(ByVal file As String)
         Dim fpath As String = file

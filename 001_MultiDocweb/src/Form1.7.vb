@@ -396,7 +396,7 @@ Partial Public Class Form1
         ' Example: dir "..\News" and name "Daily" give "<Favorites>\News\Daily.url".
         f.M_Loc.Text = ".."
         If f.ShowDialog = DialogResult.OK Then
-            Dim d As String = Replace(f._dir & "\" & f._Name & ".url", "..", System.Environment.GetFolderPath(Environment.SpecialFolder.Favorites))
+            Dim d As String = Replace(f._dir & "\" & f._Name & ".url", "..", Favorites())
             Fav_Create(d, W_curent.Url.AbsoluteUri)
         End If
     End Sub

@@ -82,7 +82,7 @@ Partial Public Class Form1
     ''' one rebuilds the list. The list is also built once straight away.
     ''' </summary>
     Private Sub FAV_New()
-        Dim selectedDir = System.Environment.GetFolderPath(Environment.SpecialFolder.Favorites)
+        Dim selectedDir = Favorites()
 
         Dim MyWatcher As FileSystemWatcher
         MyWatcher = New FileSystemWatcher(selectedDir, "*.url")
@@ -97,6 +97,18 @@ Partial Public Class Form1
     Private Sub FAV_Change(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs)
         fav()
     End Sub
+    ''' <summary>
+    ''' The user's Favorites folder; where the system names none, a Favorites folder in the user's
+    ''' home, made when missing.
+    ''' </summary>
+    Public Function Favorites() As String
+        Dim dir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.Favorites)
+        If dir = "" Then
+            dir = IO.Path.Combine(System.Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "Favorites")
+            IO.Directory.CreateDirectory(dir)
+        End If
+        Return dir
+    End Function
     Public Sub Fav_Create(ByVal path As String, ByVal url As String)
         ' Writes the Internet Shortcut INI layout, with the $url$ marker replaced by the address.
         ' An existing file at path is overwritten.
@@ -109,7 +121,7 @@ Partial Public Class Form1
     Private Sub fav()
         Control.CheckForIllegalCrossThreadCalls = False
         ListView2.Items.Clear()
-        Dim selectedDir = System.Environment.GetFolderPath(Environment.SpecialFolder.Favorites)
+        Dim selectedDir = Favorites()
         Dim subDirectoryEntries As String() = System.IO.Directory.GetDirectories(selectedDir)
         Dim subDirectoryEntries1 As String() = System.IO.Directory.GetFiles(selectedDir, "*.url")
         For Each subdirectory As String In subDirectoryEntries
@@ -171,7 +183,7 @@ Partial Public Class Form1
         ListView2.Items.Clear()
         Dim subDirectoryEntries As String() = System.IO.Directory.GetDirectories(path)
         Dim subDirectoryEntries1 As String() = System.IO.Directory.GetFiles(path, "*.url")
-        If Not path = Environment.GetFolderPath(Environment.SpecialFolder.Favorites) Then
+        If Not path = Favorites() Then
             Dim Dir_item As New ListViewItem("..")
 
             Dir_item.Tag = ".."
@@ -183,7 +195,7 @@ Partial Public Class Form1
         If Not path = ".." Then
             FAV_curent = path
         Else
-            If Not Environment.GetFolderPath(Environment.SpecialFolder.Favorites) = FAV_curent Then
+            If Not Favorites() = FAV_curent Then
                 fav_nav(Get_back(FAV_curent))
                 Exit Sub
             End If
