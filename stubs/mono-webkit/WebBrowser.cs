@@ -4,7 +4,9 @@
 // script. It only fetches the text of a page (file: URLs and plain paths from disk, http: and
 // https: through System.Net, about: as an empty page), keeps a back/forward list and raises the
 // load events that WebBrowser turns into Navigating, Navigated, ProgressChanged and
-// DocumentCompleted, so that Url, DocumentText and DocumentTitle work.
+// DocumentCompleted, so that Url, DocumentText and DocumentTitle work. Events come on the UI
+// thread; an exception thrown by an event handler is written to standard error and dropped, as
+// the Windows engine's COM boundary does. http: and https: are fetched on a worker thread.
 // It is C# because Visual Basic cannot implement IWebBrowser (BC31084).
 using System;
 using System.Collections.Generic;
@@ -28,7 +30,7 @@ namespace Mono.WebKit
         readonly List<string> history = new List<string>();
         int current = -1;   // index of the shown page in history
         int loadId;         // every new load, Stop and text replacement bumps it; an older fetch is dropped
-        bool loading;       // an http(s) fetch is under way
+        bool loading;       // a load that may still bring a page is under way
         Document document;  // before the first page an empty about:blank, as in Gecko (the wrapper's Url needs an address)
 
         // Mono's WinForms wrapper turns LoadStarted into Navigating but never copies Navigating's
@@ -51,9 +53,12 @@ namespace Mono.WebKit
 
         public bool Load(IntPtr handle, int width, int height)
         {
-            for (var c = Forms.Control.FromHandle(handle); c != null && control == null; c = c.Parent)
-                control = c as Forms.WebBrowser;
-            if (control != null) control.Navigating += OnNavigating;
+            if (control == null)
+            {
+                for (var c = Forms.Control.FromHandle(handle); c != null && control == null; c = c.Parent)
+                    control = c as Forms.WebBrowser;
+                if (control != null) control.Navigating += OnNavigating;
+            }
             Initialized = true;
             return true;
         }
@@ -164,7 +169,7 @@ namespace Mono.WebKit
             }
 
             int id = ++loadId;
-            loading = false;
+            loading = true;
             Raise("ProgressChanged", () => ProgressChanged?.Invoke(this, new ProgressChangedEventArgs(0, MaxProgress)));
             if (id != loadId) return; // a handler started another load or stopped this one
 
@@ -173,7 +178,6 @@ namespace Mono.WebKit
             {
                 // Off the UI thread, like the real engines; the result comes back through the
                 // control's message loop, so Navigate returns before Navigated and DocumentCompleted.
-                loading = true;
                 ThreadPool.QueueUserWorkItem(_ =>
                 {
                     string text;
