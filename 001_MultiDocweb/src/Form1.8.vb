@@ -581,11 +581,11 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' One-shot startup check: a StartUp_ShowHide value of 0 hides the window, then the timer stops
-    ''' itself.
+    ''' One-shot startup check: any StartUp_ShowHide value but 0 (show) hides the window in the tray,
+    ''' then the timer stops itself.
     ''' </summary>
     Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
-        If My.Settings.StartUp_ShowHide = 0 Then
+        If My.Settings.StartUp_ShowHide <> 0 Then
             Me.Visible = False
 
         End If
@@ -690,6 +690,11 @@ Partial Public Class Form1
 
     Private Sub SetingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SetingsToolStripMenuItem.Click
         Dim x As New FrmSetings
+        x.ShowDialog()
+    End Sub
+
+    Private Sub MultidocWeb211ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MultidocWeb211ToolStripMenuItem.Click
+        Dim x As New AboutBox1
         x.ShowDialog()
     End Sub
 
