@@ -742,7 +742,7 @@ Partial Class Form1
         Me.ToolStrip6.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.W_B_Back, Me.W_B_Next, Me.ToolStripSeparator2, Me.ToolStripButton6, Me.ToolStripButton7, Me.ToolStripButton8, Me.ToolStripSeparator11, Me.ToolStripButton10, Me.ToolStripSeparator1})
         Me.ToolStrip6.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip6.Name = "ToolStrip6"
-        Me.ToolStrip6.Size = New System.Drawing.Size(250, 25)
+        Me.ToolStrip6.Size = New System.Drawing.Size(300, 25)
         Me.ToolStrip6.Text = "ToolStrip6"
         '
         'W_AdressBar
@@ -752,9 +752,9 @@ Partial Class Form1
         Me.W_AdressBar.ScrollBars = System.Windows.Forms.RichTextBoxScrollBars.None
         Me.W_AdressBar.TabIndex = 1
         Me.W_AdressBar.Text = ""
-        Me.W_AdressBar.Location = New System.Drawing.Point(252, 2)
+        Me.W_AdressBar.Location = New System.Drawing.Point(302, 2)
         Me.W_AdressBar.Name = "W_AdressBar"
-        Me.W_AdressBar.Size = New System.Drawing.Size(120, 21)
+        Me.W_AdressBar.Size = New System.Drawing.Size(44, 21)
         '
         'W_Url_limit
         '
@@ -767,6 +767,7 @@ Partial Class Form1
         '
         'ToolStripTextBox1
         '
+        Me.ToolStripTextBox1.AutoSize = False
         Me.ToolStripTextBox1.Name = "ToolStripTextBox1"
         Me.ToolStripTextBox1.Size = New System.Drawing.Size(100, 25)
         '
@@ -787,13 +788,12 @@ Partial Class Form1
         'ToolStrip8
         '
         Me.ToolStrip8.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ToolStrip8.AutoSize = False
         Me.ToolStrip8.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStrip8.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.ToolStrip8.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.W_Url_limit, Me.ToolStripLabel3, Me.ToolStripTextBox1, Me.ToolStripSeparator16, Me.ToolStripButton3, Me.ToolStripSeparator15})
-        Me.ToolStrip8.Location = New System.Drawing.Point(376, 0)
+        Me.ToolStrip8.Location = New System.Drawing.Point(350, 0)
         Me.ToolStrip8.Name = "ToolStrip8"
-        Me.ToolStrip8.Size = New System.Drawing.Size(234, 25)
+        Me.ToolStrip8.Size = New System.Drawing.Size(260, 25)
         Me.ToolStrip8.Text = "ToolStrip8"
         '
         'Panel1
