@@ -188,7 +188,7 @@ Partial Public Class Form1
                         Next
                         ProgressBar1.Value = 0
                     End If
-                    If .Action = 2 Then e.Cancel = True
+                    If .Action = 2 Then e.Cancel = True : Exit Sub
                 Else
                     e.Cancel = True
                     Exit Sub
@@ -484,11 +484,9 @@ Partial Public Class Form1
         If My.Settings.option_TextMode = 1 Then CodeWithToolStripMenuItem_Click(Nothing, Nothing)
         If My.Settings.option_TextMode = 2 Then HtmlToolStripMenuItem_Click(Nothing, Nothing)
         If My.Settings.option_web_allowpopup = True Then
-            AlowPopupToolStripMenuItem.Checked = True
             AlowPopupToolStripMenuItem_Click(Nothing, Nothing)
         End If
         If My.Settings.option_web_ShowScriptError = True Then
-            ShowScriptErrorToolStripMenuItem.Checked = True
             ShowScriptErrorToolStripMenuItem_Click(Nothing, Nothing)
         End If
     End Sub

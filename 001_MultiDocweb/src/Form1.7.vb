@@ -227,7 +227,7 @@ Partial Public Class Form1
     Public Function W_Get_TabPage(ByVal WebObj As exBrowser) As MdiTabControl.TabPage
         For Each W_n As MdiTabControl.TabPage In TabControl1.TabPages
             Dim B_form As Form = W_n.Form
-            If B_form.Controls.Contains(WebObj) Then
+            If B_form.Contains(WebObj) Then
                 Return W_n
             End If
         Next
@@ -618,12 +618,8 @@ Partial Public Class Form1
             ' A new history entry is added only when both the address and the title differ from
             ' the previous navigation. Otherwise only the last entry's image is replaced. Hlast
             ' and htitle are shared by all tabs.
-            If Hlast <> l Then
-                If htitle <> wb.DocumentTitle Then
-                    Whistory.addItem(wb, New PreviewItem(wb.DocumentTitle, l, b))
-                Else
-                    Whistory(wb)(Whistory(wb).count - 1).Image = b
-                End If
+            If Whistory(wb).count = 0 OrElse (Hlast <> l AndAlso htitle <> wb.DocumentTitle) Then
+                Whistory.addItem(wb, New PreviewItem(wb.DocumentTitle, l, b))
             Else
                 Whistory(wb)(Whistory(wb).count - 1).Image = b
             End If

@@ -225,7 +225,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Function Get_name(ByVal dir As String) As String
         Dim Str() As String
-        Str = Split(dir, "\")
+        Str = Split(dir, IO.Path.DirectorySeparatorChar)
 
         Return Str(UBound(Str))
     End Function

@@ -58,6 +58,7 @@ Public Class Preview
     End Sub
 
     Private Sub ListView1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.LostFocus
+        If Disposing Or IsDisposed Then Exit Sub
         Me.Close()
     End Sub
 
@@ -88,6 +89,7 @@ Public Class Preview
     End Sub
 
     Private Sub Preview_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LostFocus
+        If Disposing Or IsDisposed Then Exit Sub
         Me.Close()
     End Sub
 End Class

@@ -150,6 +150,8 @@ namespace Mono.WebKit
         {
             url = Normalise(url);
             var start = new LoadStartedEventArgs(url, "");
+            var outerNavigating = navigating;
+            bool outerRaised = navigatingRaised;
             navigating = null;
             navigatingRaised = false;
             bool threw = !Raise("LoadStarted", () => LoadStarted?.Invoke(this, start));
@@ -158,6 +160,8 @@ namespace Mono.WebKit
             // its NavigatingExtended is cancelled).
             bool cancelled = start.Cancel || (navigating != null && navigating.Cancel)
                 || (control != null && !navigatingRaised && !threw);
+            navigating = outerNavigating;   // a load started from a handler of another load's
+            navigatingRaised = outerRaised; // LoadStarted leaves that load's state as it found it
             string scheme = url.Split(':')[0].ToLowerInvariant();
             if (cancelled || (scheme != "about" && scheme != "file" && scheme != "http" && scheme != "https"))
             {
@@ -245,7 +249,8 @@ namespace Mono.WebKit
             if (File.Exists(url) || Directory.Exists(url)) return new Uri(Path.GetFullPath(url)).AbsoluteUri;
             Uri uri;
             if (Uri.TryCreate(url, UriKind.Absolute, out uri)) return uri.AbsoluteUri;
-            return "http://" + url; // "www.example.com", as a browser's address bar takes it
+            if (Uri.TryCreate("http://" + url, UriKind.Absolute, out uri)) return uri.AbsoluteUri; // "www.example.com", as a browser's address bar takes it
+            return HomePage; // no address can be made of it
         }
 
         // Returns the address finally shown (after redirects) and the page text; never throws.
