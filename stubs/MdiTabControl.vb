@@ -200,7 +200,6 @@ Namespace MdiTabControl
         Private ReadOnly owner As TabControl
         Private ReadOnly mForm As Form
         Private mIcon As Icon
-        Private overClose As Boolean
         Private downOnClose As Boolean
 
         Friend Sub New(ByVal owner As TabControl, ByVal form As Form)
@@ -296,23 +295,6 @@ Namespace MdiTabControl
             MyBase.OnClick(e)
         End Sub
 
-        Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
-            Dim over As Boolean = CloseBounds().Contains(e.Location)
-            If over <> overClose Then
-                overClose = over
-                Invalidate()
-            End If
-            MyBase.OnMouseMove(e)
-        End Sub
-
-        Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
-            If overClose Then
-                overClose = False
-                Invalidate()
-            End If
-            MyBase.OnMouseLeave(e)
-        End Sub
-
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             Dim g As Graphics = e.Graphics
             Dim selected As Boolean = owner.SelectedPage Is Me
@@ -341,27 +323,10 @@ Namespace MdiTabControl
                                   TextFormatFlags.Left Or TextFormatFlags.VerticalCenter Or _
                                   TextFormatFlags.EndEllipsis Or TextFormatFlags.SingleLine Or TextFormatFlags.NoPrefix)
             If f IsNot Font Then f.Dispose()
-            If overClose Then
-                g.FillRectangle(SystemBrushes.ControlLight, cb)
-                g.DrawRectangle(SystemPens.ControlDark, cb)
-            End If
             Using p As New Pen(SystemColors.ControlText, 2)
                 g.DrawLine(p, cb.Left + 3, cb.Top + 3, cb.Right - 3, cb.Bottom - 3)
                 g.DrawLine(p, cb.Left + 3, cb.Bottom - 3, cb.Right - 3, cb.Top + 3)
             End Using
-            If Focused Then
-                ControlPaint.DrawFocusRectangle(g, New Rectangle(2, 2, Width - 4, Height - 4))
-            End If
-        End Sub
-
-        Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
-            MyBase.OnGotFocus(e)
-            Invalidate()
-        End Sub
-
-        Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
-            MyBase.OnLostFocus(e)
-            Invalidate()
         End Sub
 
     End Class

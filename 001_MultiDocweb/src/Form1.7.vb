@@ -615,9 +615,9 @@ Partial Public Class Form1
                 End If
             End If
 
-            ' A new history entry is added only when both the address and the title differ from
-            ' the previous navigation. Otherwise only the last entry's image is replaced. Hlast
-            ' and htitle are shared by all tabs.
+            ' A new history entry is added for a tab's first page, and then only when both the
+            ' address and the title differ from the previous navigation. Otherwise only the last
+            ' entry's image is replaced. Hlast and htitle are shared by all tabs.
             If Whistory(wb).count = 0 OrElse (Hlast <> l AndAlso htitle <> wb.DocumentTitle) Then
                 Whistory.addItem(wb, New PreviewItem(wb.DocumentTitle, l, b))
             Else

@@ -24,23 +24,12 @@ Public Class FrmPopup
     ''' A popup that wants to open url.
     ''' </summary>
     Public Sub New(ByVal main As Form1, ByVal url As String)
-        ' This call is required by the Windows Form Designer.
-        InitializeComponent()
-        _main = main
-        _url = url
-        _type = Ttype.Popup
-        _left = My.Settings.Popup_BlockT
-        Me.Text = "Popup"
-        Label1.Text = "This page wants to open a new window:"
-        L_Url.Text = url
-        OK_Button.Text = "Open in a new tab"
-        Cancel_Button.Text = "Block"
-        ShowLeft()
+        Me.New(main, Nothing, "", url, Ttype.Popup, Nothing)
     End Sub
 
     ''' <summary>
-    ''' A tab locked to lockedUrl that is about to go to url. ShowDialog gives OK to let it go and
-    ''' Cancel to stay.
+    ''' A tab locked to lockedUrl that is about to go to url (type UrlLock), or a popup. For the
+    ''' lock, ShowDialog gives OK to let it go and Cancel to stay.
     ''' </summary>
     Public Sub New(ByVal main As Form1, ByVal browserForm As FrmBrowser, ByVal lockedUrl As String, ByVal url As String, ByVal type As Ttype, ByVal browser As exBrowser)
         ' This call is required by the Windows Form Designer.

@@ -1,10 +1,12 @@
+Imports System.Linq
 Imports System.Reflection
 Imports MultiDoc_web
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Starts the main window as the program does and reaches its private parts for the tests.
+''' Starts the main window as the program does, reaches its private parts, waits on it and answers
+''' its dialogs, for the tests.
 ''' </summary>
 Module Program
     ''' <summary>
@@ -34,4 +36,25 @@ Module Program
     Public Function Field(ByVal f As Object, ByVal name As String) As Object
         Return f.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(f)
     End Function
+
+    Public Function Until(ByVal done As Func(Of Boolean), Optional ByVal ms As Integer = 5000) As Boolean
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Do Until done() OrElse sw.ElapsedMilliseconds > ms
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return done()
+    End Function
+
+    ' Acts on the next window of type T (and title) once it is open, as a user answering a dialog.
+    Public Sub Answer(Of T As Form)(ByVal act As Action(Of T), Optional ByVal title As String = Nothing)
+        Dim tm As New Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                Dim d As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso (title Is Nothing OrElse x.Text = title))
+                                If d Is Nothing Then Exit Sub
+                                tm.Dispose()
+                                act(d)
+                            End Sub
+        tm.Start()
+    End Sub
 End Module

@@ -6,31 +6,6 @@ Imports MultiDoc_web
 Public Class ProgramTests
     Private Const RunKey As String = "SOFTWARE\Microsoft\Windows\CurrentVersion\Run"
 
-    ''' <summary>
-    ''' Answers the first open window that fits once it shows, from a timer, so a modal call returns.
-    ''' </summary>
-    Private Shared Sub WhenShown(ByVal fits As Func(Of Form, Boolean), ByVal answer As Action(Of Form))
-        Dim tm As New Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                For Each o As Form In Application.OpenForms
-                                    If fits(o) Then
-                                        tm.Stop()
-                                        answer(o)
-                                        Exit For
-                                    End If
-                                Next
-                            End Sub
-        tm.Start()
-    End Sub
-
-    Private Shared Sub Wait(ByVal ms As Integer)
-        Dim t As Date = Now.AddMilliseconds(ms)
-        While Now < t
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
-    End Sub
-
     <Fact>
     Public Sub SettingsDialogShowsTheStoredValuesAndSavesTheChangedOnes()
         Dim f As Form1 = Start()
@@ -90,7 +65,7 @@ Public Class ProgramTests
             ' Started at login with "hide in the tray" chosen, the window hides itself.
             MultiDoc_web.My.MySettings.Default.StartUp_ShowHide = 1
             f.cmd("/startup")
-            Wait(800)
+            Until(Function() False, 800)
             Assert.False(f.Visible)
         Finally
             Quit(f)
@@ -123,15 +98,15 @@ Public Class ProgramTests
             f.ToolStripMenuItem14.PerformClick()
             Assert.True(f.Visible)
             Dim opened As Boolean = False
-            WhenShown(Function(o) TypeOf o Is FrmSetings, Sub(o)
-                                                                opened = True
-                                                                o.Close()
-                                                            End Sub)
+            Answer(Of FrmSetings)(Sub(o)
+                                      opened = True
+                                      o.Close()
+                                  End Sub)
             f.SetingsToolStripMenuItem.PerformClick()
             Assert.True(opened)
-            WhenShown(Function(o) o.GetType().Name = "MessageBoxForm", Sub(o) o.DialogResult = DialogResult.Yes)
+            Answer(Of Form)(Sub(o) o.DialogResult = DialogResult.Yes, "Confirmation")
             f.ToolStripMenuItem15.PerformClick()
-            Wait(300)
+            Until(Function() False, 300)
             Assert.True(CBool(Field(f, "_exit")))
             Assert.False(f.Visible)
         Finally
@@ -157,10 +132,10 @@ Public Class ProgramTests
         Dim f As Form1 = Start()
         Try
             Dim text As String = Nothing
-            WhenShown(Function(o) TypeOf o Is AboutBox1, Sub(o)
-                                                               text = o.Text
-                                                               o.Close()
-                                                           End Sub)
+            Answer(Of AboutBox1)(Sub(o)
+                                     text = o.Text
+                                     o.Close()
+                                 End Sub)
             f.MultidocWeb211ToolStripMenuItem.PerformClick()
             Assert.StartsWith("About ", text)
         Finally

@@ -368,15 +368,6 @@ Friend Module WebTestKit
         Return CType(Field(f, "W_curent"), exBrowser)
     End Function
 
-    Function Until(ByVal done As Func(Of Boolean), Optional ByVal ms As Integer = 5000) As Boolean
-        Dim sw As Stopwatch = Stopwatch.StartNew()
-        Do Until done() OrElse sw.ElapsedMilliseconds > ms
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-        Return done()
-    End Function
-
     Sub Settle(ByVal f As Form1) ' http pages come back through the message loop
         Until(Function() Not Cur(f).IsBusy)
     End Sub
@@ -405,18 +396,6 @@ Friend Module WebTestKit
         Run(f, "W_B_Back_DropDownOpened", f.W_B_Back, EventArgs.Empty)
         Return Application.OpenForms.OfType(Of Preview)().Single()
     End Function
-
-    ' Acts on the next window of type T (and title) once it is open, as a user answering a dialog.
-    Sub Answer(Of T As Form)(ByVal act As Action(Of T), Optional ByVal title As String = Nothing)
-        Dim tm As New Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                Dim d As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso (title Is Nothing OrElse x.Text = title))
-                                If d Is Nothing Then Exit Sub
-                                tm.Dispose()
-                                act(d)
-                            End Sub
-        tm.Start()
-    End Sub
 End Module
 
 ' A page on 127.0.0.1 that comes after a delay, so a load can be watched or stopped.
