@@ -399,8 +399,7 @@ Partial Public Class Form1
                     Dim xpath, ext As String
                     xpath = sav.var_get(Smenu_sel.Name)
                     ext = Mid(xpath, Len(xpath) - 2).ToLower
-                    Dim xt = Split(xpath, "\")
-                    xpath = xt(UBound(xt))
+                    xpath = IO.Path.GetFileName(xpath)
                     Dim text = RichTextBox1.Rtf
                     Dim _password = frmp._password
                     Dim Lock = frmp._lock
@@ -485,18 +484,16 @@ Partial Public Class Form1
                 Dim xpath, ext As String
                 xpath = sav.var_get(Smenu_sel.Name)
                 ext = Mid(xpath, Len(xpath) - 2).ToLower
-                Dim xt = Split(xpath, "\")
-                xpath = xt(UBound(xt))
                 Dim text = RichTextBox1.Rtf
                 Dim Lock = False
                 Dim Ext1 = System.IO.Path.GetExtension(xpath)
                 Dim p As Boolean
-                If Ext1.ToLower = "2sf" Then
+                If Ext1.ToLower = ".2sf" Then
                     Lock = True
                     p = True
                 Else
 
-                    p = False
+                    p = True
 
                 End If
 

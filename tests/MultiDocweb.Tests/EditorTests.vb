@@ -150,6 +150,23 @@ Public Class EditorTests
 
 
     <Fact>
+    Public Sub E3_OpensRichAndPlainFilesFromMenuKeysCommandLineAndDrop()
+        Editing(Sub(f)
+                    Dim rtf = Made("a.rtf", Rich("rich")), txt = Made("b.txt", "plain text")
+                    Answering(Sub() f.OpenNewToolStripMenuItem.PerformClick(), Picked(rtf))
+                    Assert.Equal("rich", Text(f))
+                    Assert.True(f.RichTextBox1.SelectionFont.Bold)
+                    Answering(Sub() Press(f, Keys.Control Or Keys.O), Picked(txt))
+                    Assert.Equal("plain text", Text(f))
+                    ' A "/" makes an argument a switch, so paths are given as the program's own "\" paths.
+                    f.cmd(rtf.Replace("/", "\"))
+                    Run(f, "Form1_DragDrop", f, New DragEventArgs(New DataObject(DataFormats.FileDrop, {txt.Replace("/", "\")}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+                    Assert.Equal({"a.rtf", "b.txt", "a.rtf", "b.txt"}, f.Bar1.Items.Cast(Of ToolStripItem).Skip(1).Select(Function(b) Path.GetFileName(b.Text.Replace("\", "/"))))
+                    Assert.False(Shown(f).Text.EndsWith("*"))
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub E4_SwitchesDocumentsByTabAndWindowList()
         Editing(Sub(f)
                     f.RichTextBox1.Text = "one"
@@ -473,6 +490,26 @@ Public Class EditorTests
                     Assert.Equal({Not was, Not was}, {f.RichTextBox1.WordWrap, f.WordWrapToolStripMenuItem.Checked})
                     f.WordWrapToolStripMenuItem.PerformClick()
                     Assert.Equal(was, f.RichTextBox1.WordWrap)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub E18_SavesWithAPasswordAndOpensWithIt()
+        Editing(Sub(f)
+                    Dim rtf = Made("notes.rtf", Rich("secret")), locked = Path.ChangeExtension(rtf, "1sf")
+                    f.open(rtf)
+                    Dim heard = Answering(Sub() f.SaveWithPasswordToolStripMenuItem.PerformClick(), Typed("pw"), Folder(Path.GetDirectoryName(rtf)), Click("OK"))
+                    Assert.Equal("Process is done", heard.Last())
+                    Assert.DoesNotContain("secret", File.ReadAllText(locked))
+                    Answering(Sub() f.open(locked), Typed("pw"))
+                    Assert.Equal("secret", Text(f))
+                    Assert.Contains("\b", f.RichTextBox1.Rtf)
+                    f.RichTextBox1.Text = "changed"
+                    Answering(Sub() Press(f, Keys.Control Or Keys.S), Typed("pw"), Click("OK"))
+                    Answering(Sub() f.open(locked), Typed("pw"))
+                    Assert.Equal("changed", Text(f))
+                    heard = Answering(Sub() f.open(locked), Typed(""), Click("OK"))
+                    Assert.Equal("Password invalid", heard.Last())
                 End Sub)
     End Sub
 End Class
