@@ -4,8 +4,8 @@ Partial Public Class Form1
     Public Event window_change As window_changeEventHandler
 
     ''' <summary>
-    ''' Syncs the three mode menu checks, enables the calculator catcher only in html mode, and
-    ''' persists the mode as an integer immediately.
+    ''' Syncs the three mode menu checks, enables the calculator catcher only in text mode (the code
+    ''' and html handlers turn it off), and persists the mode as an integer immediately.
     ''' </summary>
     Public Sub swith_textType(ByVal t As Text_type_enum)
         Select Case t
@@ -20,12 +20,12 @@ Partial Public Class Form1
                 CodeWithToolStripMenuItem.Checked = False
                 NormalTextToolStripMenuItem.Checked = True
                 HtmlToolStripMenuItem.Checked = False
-                Calc_catch.Enabled = False
+                Calc_catch.Enabled = True
             Case Text_type_enum.html
                 CodeWithToolStripMenuItem.Checked = False
                 NormalTextToolStripMenuItem.Checked = False
                 HtmlToolStripMenuItem.Checked = True
-                Calc_catch.Enabled = True
+                Calc_catch.Enabled = False
         End Select
         Text_type = t
 

@@ -555,7 +555,6 @@ Partial Public Class Form1
 
 
             With RichTextBox1
-                Dim ch As String = Mid(.Text, .SelectionStart - 1, 1)
 
                 sel_ch = False
                 ' d is 1-based, so d - 1 is the partner's 0-based index. Both brackets are made

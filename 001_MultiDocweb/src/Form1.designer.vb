@@ -1538,7 +1538,7 @@ Partial Class Form1
         'Label3
         '
         Me.Label3.AutoSize = False
-        Me.Label3.Text = "(html mode)"
+        Me.Label3.Text = "(text mode)"
         Me.Label3.Location = New System.Drawing.Point(6, 112)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(104, 13)

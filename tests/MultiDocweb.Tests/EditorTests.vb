@@ -400,8 +400,12 @@ Public Class EditorTests
                     f.TextBox2.Text = "12*3"
                     Run(f, "TextBox2_KeyDown", f.TextBox2, New KeyEventArgs(Keys.Enter))
                     Assert.Equal("12*3=36" & vbCrLf, f.TextBox2.Text)
+                    f.HtmlToolStripMenuItem.PerformClick()
+                    Assert.False(f.Calc_catch.Enabled)
+                    f.NormalTextToolStripMenuItem.PerformClick()
                     f.RichTextBox1.Text = "total 2+3"
                     f.RichTextBox1.Select(9, 0)
+                    Assert.True(f.Calc_catch.Enabled)
                     f.Calc_catch.Checked = True
                     Press(f, Keys.Oemplus)
                     Assert.Equal("total 2+3=5", f.RichTextBox1.Text)
@@ -416,12 +420,12 @@ Public Class EditorTests
                         f.RichTextBox1.Text = "f(a{b)"
                         f.ToolStripButton1.PerformClick()
                         Assert.Equal("Braquet error: {}", f.Status1.Text)
-                        f.RichTextBox1.Text = "a{" & vbLf & "x" & vbLf & "}"
+                        f.RichTextBox1.Text = "{" & vbLf & "x" & vbLf & "}"
                         Press(f, Keys.Enter)
                         Assert.Equal("Redy.", f.Status1.Text)
-                        f.RichTextBox1.Select(2, 0)
+                        f.RichTextBox1.Select(1, 0)
                         Dim shown As New RichTextBox With {.Rtf = f.RichTextBox1.Rtf}
-                        Assert.Equal({True, False, True}, {1, 3, 5}.Select(Function(i)
+                        Assert.Equal({True, False, True}, {0, 2, 4}.Select(Function(i)
                                                                                 shown.Select(i, 1)
                                                                                 Return shown.SelectionFont.Bold
                                                                             End Function))
