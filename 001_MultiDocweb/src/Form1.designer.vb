@@ -767,7 +767,6 @@ Partial Class Form1
         '
         'ToolStripTextBox1
         '
-        Me.ToolStripTextBox1.AutoSize = False
         Me.ToolStripTextBox1.Name = "ToolStripTextBox1"
         Me.ToolStripTextBox1.Size = New System.Drawing.Size(100, 25)
         '
