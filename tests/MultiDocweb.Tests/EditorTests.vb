@@ -482,10 +482,6 @@ Public Class EditorTests
                 End Sub)
     End Sub
 
-    ''' <summary>
-    ''' The locked kind (.2sf) cannot be made on this host: see the report.
-    ''' </summary>
-
     <Fact>
     Public Sub E19_WordWrapToggles()
         Editing(Sub(f)
@@ -497,6 +493,9 @@ Public Class EditorTests
                 End Sub)
     End Sub
 
+    ''' <summary>
+    ''' The locked kind (.2sf) cannot be made on this host: Mono has no volume serial to lock it to.
+    ''' </summary>
     <Fact>
     Public Sub E18_SavesWithAPasswordAndOpensWithIt()
         Editing(Sub(f)

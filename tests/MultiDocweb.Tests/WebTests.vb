@@ -387,7 +387,7 @@ Friend Module WebTestKit
     End Sub
 
     ' Opens the back button's history drop-down on two entries, laid in the tab's history as
-    ' web_navigating records them on Windows; under Mono it records at most one (see the report).
+    ' web_navigating records them on Windows; under Mono, which never raises DocumentTitleChanged, it records at most one.
     Function OpenHistory(ByVal f As Form1, ByVal p1 As String, ByVal p2 As String) As Preview
         Dim hist As P_Col_Browser = CType(Field(f, "Whistory"), P_Col_Browser)
         hist.addBrowser(Cur(f))
