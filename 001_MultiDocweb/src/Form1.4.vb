@@ -106,7 +106,7 @@ Partial Public Class Form1
     End Sub
 #End Region
 #Region "Form"
-    Private Sub Form1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
+    Private Sub Form1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop, RichTextBox1.DragDrop
         ' Each dropped path goes through the same handling as a command-line argument.
         Dim s() As String = e.Data.GetData(DataFormats.FileDrop)
         For Each path As String In s

@@ -344,10 +344,10 @@ Partial Public Class Form1
         Return mm
     End Function
     ''' <summary>
-    ''' Returns the part after the last "\", or the whole string if there is none.
+    ''' Returns the part after the last "\" or system separator, or the whole string if there is none.
     ''' </summary>
     Private Function g_name(ByVal source As String) As String
-        Dim res() As String = Split(source, "\")
+        Dim res() As String = Split(Replace(source, "\", IO.Path.DirectorySeparatorChar), IO.Path.DirectorySeparatorChar)
         Return res(UBound(res))
     End Function
 
@@ -588,21 +588,31 @@ Partial Public Class Form1
                 Dim e As Integer = F_Code_last.b
                 Dim s As Integer = F_Code_last.a
                 Dim pos As Integer = .SelectionStart
+                ' Mono types on in the bracket's bold, so a character typed right after the pair
+                ' is made regular with it.
+                If pos = Math.Max(s, e) + 2 Then
+                    If s < e Then e += 1 Else s += 1
+                End If
 
                 ' The reset covers everything from one bracket to the other, so any bold text
-                ' between them also becomes regular.
+                ' between them also becomes regular. The first bracket's font gives the face and
+                ' size, as a range that mixes bold and regular may have no SelectionFont (Mono).
                 If s < e Then
                     .SelectionStart = s
+                    .SelectionLength = 1
+                    Dim f As Font = .SelectionFont
                     .SelectionLength = e - s + 1
                     Dim x As String = .SelectedText
-                    .SelectionFont = New Font(.SelectionFont, FontStyle.Regular)
+                    .SelectionFont = New Font(f, FontStyle.Regular)
                     .SelectionLength = 0
                     .SelectionStart = pos
                 Else
                     .SelectionStart = e
+                    .SelectionLength = 1
+                    Dim f As Font = .SelectionFont
                     .SelectionLength = s - e + 1
                     Dim x As String = .SelectedText
-                    .SelectionFont = New Font(.SelectionFont, FontStyle.Regular)
+                    .SelectionFont = New Font(f, FontStyle.Regular)
                     .SelectionLength = 0
                     .SelectionStart = pos
                 End If

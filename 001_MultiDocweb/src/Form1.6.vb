@@ -66,8 +66,10 @@ Partial Public Class Form1
                 s_new(g_name(fpath), fpath)
 
                 ' The formats are tried in turn: RichText, then PlainText, then UnicodePlainText.
-                ' An error from the last one is not caught.
+                ' An error from the last one is not caught. A file that does not begin as RTF is
+                ' refused as RichText here, as Windows' LoadFile does and Mono's does not.
                 Try
+                    If Not IO.File.ReadAllText(fpath).StartsWith("{\rtf") Then Throw New FormatException
                     RichTextBox1.LoadFile(fpath, RichTextBoxStreamType.RichText)
                 Catch ex As Exception
                     Try

@@ -1035,7 +1035,7 @@ Partial Class Form1
         '
         'C_PoliceBox
         '
-        Me.C_PoliceBox.Items.AddRange(New Object() {"Arial", "Courier New", "Microsoft Sans Serif", "Tahoma", "Times New Roman", "Verdana"})
+        Me.C_PoliceBox.Items.AddRange(New Object() {"Arial", "Courier New", "Microsoft Sans Serif", "Tahoma", "Times New Roman", "Verdana", "DejaVu Sans", "DejaVu Serif", "DejaVu Sans Mono"})
         Me.C_PoliceBox.ToolTipText = "Font"
         Me.C_PoliceBox.Name = "C_PoliceBox"
         Me.C_PoliceBox.Size = New System.Drawing.Size(120, 25)

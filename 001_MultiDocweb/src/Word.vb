@@ -37,7 +37,7 @@ Public Class Word
             x.SubItems.Add(Z(i))
             ListView1.Items.Add(x)
         Next i
-        S = Split(txt, Chr(32))
+        S = Split(Replace(txt, Chr(10), Chr(32)), Chr(32))
         C = Split(txt, Chr(10))
 
 
@@ -46,9 +46,10 @@ Public Class Word
         Dim Av_w As Integer ' word for line
         Dim Av_c_l As Integer ' char for line 
         Dim Av_c_w As Integer ' char by world
-        ' UBound of a Split result is the separator count, so "a b c" split on spaces gives 2.
-        line = UBound(C)
-        word = UBound(S)
+        ' Words are the runs between spaces or line breaks, lines the parts between line breaks,
+        ' so "a b c" gives 3 words on 1 line, and an empty text no word.
+        line = UBound(C) + 1
+        word = Array.FindAll(S, Function(p) p <> "").Length
 
         ' This guard keeps the divisions below from dividing by zero.
         If word = 0 Or line = 0 Then

@@ -149,20 +149,26 @@ Public Class EditorTests
     End Sub
 
 
+    ''' <summary>
+    ''' Plain text keeps its lines and its braces, and the tabs are named by file name whether the
+    ''' path is the system's (dialog) or the program's own "\" path (command line, drop).
+    ''' </summary>
     <Fact>
     Public Sub E3_OpensRichAndPlainFilesFromMenuKeysCommandLineAndDrop()
         Editing(Sub(f)
-                    Dim rtf = Made("a.rtf", Rich("rich")), txt = Made("b.txt", "plain text")
+                    Dim plain = "plain beta" & vbLf & "line {two} \b"
+                    Dim rtf = Made("a.rtf", Rich("rich")), txt = Made("b.txt", plain)
                     Answering(Sub() f.OpenNewToolStripMenuItem.PerformClick(), Picked(rtf))
                     Assert.Equal("rich", Text(f))
                     Assert.True(f.RichTextBox1.SelectionFont.Bold)
                     Answering(Sub() Press(f, Keys.Control Or Keys.O), Picked(txt))
-                    Assert.Equal("plain text", Text(f))
+                    Assert.Equal(plain, Text(f))
                     ' A "/" makes an argument a switch, so paths are given as the program's own "\" paths.
-                    f.cmd(rtf.Replace("/", "\"))
-                    Run(f, "Form1_DragDrop", f, New DragEventArgs(New DataObject(DataFormats.FileDrop, {txt.Replace("/", "\")}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
-                    Assert.Equal({"a.rtf", "b.txt", "a.rtf", "b.txt"}, f.Bar1.Items.Cast(Of ToolStripItem).Skip(1).Select(Function(b) Path.GetFileName(b.Text.Replace("\", "/"))))
-                    Assert.False(Shown(f).Text.EndsWith("*"))
+                    f.cmd(txt.Replace("/", "\"))
+                    Assert.Equal(plain, Text(f))
+                    Run(f.RichTextBox1, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {txt.Replace("/", "\"), rtf.Replace("/", "\")}), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+                    Assert.Equal({"a.rtf", "b.txt", "b.txt", "b.txt", "a.rtf"}, f.Bar1.Items.Cast(Of ToolStripItem).Skip(1).Select(Function(b) b.Text))
+                    Assert.Equal("rich", Text(f))
                 End Sub)
     End Sub
 
@@ -288,6 +294,8 @@ Public Class EditorTests
                     Assert.Equal(20.0F, r.SelectionFont.Size)
                     Assert.Equal(Color.Red.ToArgb(), r.SelectionColor.ToArgb())
                     Assert.Equal(HorizontalAlignment.Center, r.SelectionAlignment)
+                    f.C_PoliceBox.SelectedItem = "DejaVu Serif"
+                    Assert.Equal("DejaVu Serif", r.SelectionFont.Name)
                     f.CutToolStripMenuItem.PerformClick()
                     Assert.Equal(" two", r.Text)
                     f.C_Undo.PerformClick()
@@ -429,6 +437,17 @@ Public Class EditorTests
                                                                                 shown.Select(i, 1)
                                                                                 Return shown.SelectionFont.Bold
                                                                             End Function))
+                        ' Typing on after a highlighted pair makes the pair regular again.
+                        f.RichTextBox1.Text = "f(x)"
+                        f.RichTextBox1.Select(4, 0)
+                        f.RichTextBox1.SelectedText = " "
+                        f.RichTextBox1.SelectedText = "z"
+                        Assert.Equal("f(x) z", Text(f))
+                        shown.Rtf = f.RichTextBox1.Rtf
+                        Assert.DoesNotContain(True, Enumerable.Range(0, 6).Select(Function(i)
+                                                                                      shown.Select(i, 1)
+                                                                                      Return shown.SelectionFont.Bold
+                                                                                  End Function))
                         f.HtmlToolStripMenuItem.PerformClick()
                         f.RichTextBox1.Text = "<b>hi</b>"
                         Press(f, Keys.Enter)
@@ -447,8 +466,13 @@ Public Class EditorTests
                     Dim w = Application.OpenForms.OfType(Of Word).Single()
                     Try
                         Run(w, "Timer1_Tick", w.Timer1, EventArgs.Empty)
-                        Assert.StartsWith("Word Count:  3" & vbCrLf & "Line Count:  1" & vbCrLf & "Char Count:  23", w.Label1.Text)
+                        Assert.StartsWith("Word Count:  5" & vbCrLf & "Line Count:  2" & vbCrLf & "Char Count:  23", w.Label1.Text)
                         Assert.Equal("4", w.ListView1.Items(AscW("e")).SubItems(1).Text)
+                        For Each c In {({"a b c", "Word Count:  3" & vbCrLf & "Line Count:  1"}), ({"", "no text or no line."})}
+                            f.RichTextBox1.Text = c(0)
+                            Run(w, "Timer1_Tick", w.Timer1, EventArgs.Empty)
+                            Assert.StartsWith(c(1), w.Label1.Text)
+                        Next
                     Finally
                         w.Close()
                     End Try
