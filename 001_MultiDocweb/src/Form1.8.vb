@@ -86,6 +86,7 @@ Partial Public Class Form1
 
         Dim MyWatcher As FileSystemWatcher
         MyWatcher = New FileSystemWatcher(selectedDir, "*.url")
+        MyWatcher.SynchronizingObject = Me
         MyWatcher.EnableRaisingEvents = True
         MyWatcher.IncludeSubdirectories = True
         AddHandler MyWatcher.Created, AddressOf FAV_Change

@@ -103,9 +103,19 @@ Public Class WebTests
                                       End Sub)
                     f.ToolStripButton13.PerformClick()
                     Assert.Contains("URL=" & p, File.ReadAllText(Path.Combine(dir, "Two.url")))
+                    ' The folder watcher rebuilds the list once a change, so nothing is listed twice.
+                    Answer(Of newfav)(Sub(d)
+                                          d.M_Name.Text = name
+                                          d.OK_Button.PerformClick()
+                                      End Sub)
+                    f.ToolStripButton13.PerformClick()
+                    Assert.True(Until(Function() items().Any(Function(i) i.Text = name And i.ImageIndex = 2)))
+                    Until(Function() False, 1000)
+                    Assert.Equal(items().Count(), items().Select(Function(i) CStr(i.Tag)).Distinct().Count())
                 End Sub)
         Finally
             Directory.Delete(dir, True)
+            File.Delete(dir & ".url")
         End Try
     End Sub
 
@@ -115,6 +125,7 @@ Public Class WebTests
                 f.ToolStripTextBox1.Text = "mono tabs"
                 Run(f, "ToolStripTextBox1_KeyDown1", f.ToolStripTextBox1, New KeyEventArgs(Keys.Enter))
                 Settle(f)
+                Assert.Equal(100, f.ToolStripTextBox1.Width) ' wide enough to click into
                 Assert.Equal("http://www.google.ca/search?sourceid=navclient&q=mono%20tabs", Cur(f).Url.AbsoluteUri)
                 Assert.Equal("", f.ToolStripTextBox1.Text)
             End Sub)
@@ -160,23 +171,24 @@ Public Class WebTests
                 Go(f, Page("w8", "Opener"))
                 Dim opener As exBrowser = Cur(f), fb As FrmBrowser = CType(opener.FindForm(), FrmBrowser)
                 Dim ask As New ComponentModel.CancelEventArgs, n As Integer = f.TabControl1.TabPages.Count
+                Dim p As String = Page("w8-a-popup-with-a-rather-long-name", "Popup"), p2 As String = Page("w8b", "Allowed")
                 Setting.Popup_BlockT = 1
-                Run(opener, "OnNewWindow", ask) ' what the Windows engine does for window.open; Mono never does
+                ' What the Windows engine calls for window.open once the sink is connected; Mono never does.
+                CType(New exBrowser.Events(opener), exBrowser.DWebBrowserEvents2).NewWindow3(Nothing, ask.Cancel, 0, opener.Url.AbsoluteUri, p)
                 Assert.True(ask.Cancel)
                 Dim dialog As FrmPopup = Application.OpenForms.OfType(Of FrmPopup)().Single()
                 Assert.True(Until(Function() dialog.IsDisposed, 3000))
                 Assert.Equal("Blocked(1)", fb._BlockedDropDown.Text)
-                Dim p As String = Page("w8-a-popup-with-a-rather-long-name", "Popup")
-                fb.Block(p)
-                Dim blocked As ToolStripItem = fb._BlockedDropDown.DropDownItems(1)
+                Dim blocked As ToolStripItem = fb._BlockedDropDown.DropDownItems(0)
                 Assert.Equal(Mid(p, 1, 30) & "...", blocked.Text)
                 Run(fb, "_BlockedDropDown_DropDownItemClicked", fb._BlockedDropDown, New ToolStripItemClickedEventArgs(blocked))
                 Assert.Equal(p, Cur(f).Url.AbsoluteUri)
-                Assert.Equal("Blocked(1)", fb._BlockedDropDown.Text)
+                Assert.Equal("Blocked(0)", fb._BlockedDropDown.Text)
                 Setting.Popup_BlockT = 0
                 f.AlowPopupToolStripMenuItem.PerformClick() ' for the current tab, the reopened one
-                Run(Cur(f), "OnNewWindow", New ComponentModel.CancelEventArgs)
+                CType(New exBrowser.Events(Cur(f)), exBrowser.DWebBrowserEvents2).NewWindow3(Nothing, ask.Cancel, 0, p, p2)
                 Assert.Equal(n + 2, f.TabControl1.TabPages.Count)
+                Assert.True(Until(Function() Cur(f).Url IsNot Nothing AndAlso Cur(f).Url.AbsoluteUri = p2))
                 Quit(f)
                 Web(Sub(g) Assert.True(g.AlowPopupToolStripMenuItem.Checked))
             End Sub, "Popup_BlockT", "option_web_allowpopup")
