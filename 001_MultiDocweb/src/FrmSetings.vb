@@ -67,8 +67,8 @@ Public Class FrmSetings
     Public Sub Save()
         With My.Settings
             ' This compares against the stored value, so it must run before Startup is
-            ' overwritten; it only fires when startup is being turned off, and deletes the Run value.
-            If g_STARTUP.Checked = False And .Startup = True Then frm1.strtup(True)
+            ' overwritten; turning startup on writes the Run value, turning it off deletes it.
+            If g_STARTUP.Checked <> .Startup Then frm1.strtup(Not g_STARTUP.Checked)
             .G_Rem_Loc = G_REM_LOC.Checked
             .G_Rem_Size = G_REM_SIZE.Checked
             .G_Rem_Split = G_REM_SPLIT.Checked

@@ -1,4 +1,5 @@
 Imports System.Collections.ObjectModel
+Imports System.Linq
 Imports Microsoft.VisualBasic.ApplicationServices
 Imports Microsoft.Win32
 Imports MultiDoc_web
@@ -51,17 +52,43 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub StartAtLoginWritesTheRunValueAndTurningItOffDeletesIt()
-        MultiDoc_web.My.MySettings.Default.Startup = True
-        MultiDoc_web.My.MySettings.Default.Save()
+    Public Sub SettingsKeepTheirDefaultsThroughTheFirstSaveAndARestart()
+        ' As on a fresh home folder: the test host's stored settings are removed.
+        Dim local As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        For Each stored In IO.Directory.GetFiles(local, "user.config", IO.SearchOption.AllDirectories).Where(Function(c) c.Contains("MultiDocweb.Tests"))
+            IO.File.Delete(stored)
+        Next
+        MultiDoc_web.My.MySettings.Default.Reload()
+        Quit(Start()) ' the first start saves every setting
         Dim f As Form1 = Start()
         Try
-            Assert.Contains("/startup", CStr(Registry.LocalMachine.OpenSubKey(RunKey).GetValue("MultiDoc")))
+            Assert.Equal("Document1.rtf", f.Bar1.Items(0).Text)
             Dim s As New FrmSetings
             s.Show()
-            s.g_STARTUP.Checked = False
-            s.Button1.PerformClick()
-            Assert.Null(Registry.LocalMachine.OpenSubKey(RunKey).GetValue("MultiDoc"))
+            Assert.Equal({"Document", "about:Tabs"}, {s.T_DefaultDocument.Text, s.W_NewTab.Text})
+            s.Close()
+            f.ToolStripButton3.PerformClick()
+            Assert.Contains("<h1>New Tab</h1>", Cur(f).DocumentText)
+        Finally
+            Quit(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StartAtLoginWritesTheRunValueAndTurningItOffDeletesIt()
+        MultiDoc_web.My.MySettings.Default.Startup = False
+        MultiDoc_web.My.MySettings.Default.Startupp = True ' not the first start, which turns it on
+        MultiDoc_web.My.MySettings.Default.Save()
+        Registry.LocalMachine.CreateSubKey(RunKey).DeleteValue("MultiDoc", False)
+        Dim f As Form1 = Start()
+        Try
+            For Each login In {True, False}
+                Dim s As New FrmSetings
+                s.Show()
+                s.g_STARTUP.Checked = login
+                s.Button1.PerformClick()
+                Assert.Equal(login, CStr(Registry.LocalMachine.OpenSubKey(RunKey).GetValue("MultiDoc", "")).Contains("/startup"))
+            Next
             ' Started at login with "hide in the tray" chosen, the window hides itself.
             MultiDoc_web.My.MySettings.Default.StartUp_ShowHide = 1
             f.cmd("/startup")
