@@ -597,10 +597,11 @@ Partial Public Class Form1
                 ' The reset covers everything from one bracket to the other, so any bold text
                 ' between them also becomes regular. The first bracket's font gives the face and
                 ' size, as a range that mixes bold and regular may have no SelectionFont (Mono).
+                .SelectionStart = Math.Min(s, e)
+                .SelectionLength = 1
+                Dim f As Font = .SelectionFont
                 If s < e Then
                     .SelectionStart = s
-                    .SelectionLength = 1
-                    Dim f As Font = .SelectionFont
                     .SelectionLength = e - s + 1
                     Dim x As String = .SelectedText
                     .SelectionFont = New Font(f, FontStyle.Regular)
@@ -608,8 +609,6 @@ Partial Public Class Form1
                     .SelectionStart = pos
                 Else
                     .SelectionStart = e
-                    .SelectionLength = 1
-                    Dim f As Font = .SelectionFont
                     .SelectionLength = s - e + 1
                     Dim x As String = .SelectedText
                     .SelectionFont = New Font(f, FontStyle.Regular)

@@ -433,10 +433,11 @@ Public Class EditorTests
                         Assert.Equal("Redy.", f.Status1.Text)
                         f.RichTextBox1.Select(1, 0)
                         Dim shown As New RichTextBox With {.Rtf = f.RichTextBox1.Rtf}
-                        Assert.Equal({True, False, True}, {0, 2, 4}.Select(Function(i)
-                                                                                shown.Select(i, 1)
-                                                                                Return shown.SelectionFont.Bold
-                                                                            End Function))
+                        Dim bold As Func(Of Integer, Boolean) = Function(i)
+                                                                    shown.Select(i, 1)
+                                                                    Return shown.SelectionFont.Bold
+                                                                End Function
+                        Assert.Equal({True, False, True}, {0, 2, 4}.Select(bold))
                         ' Typing on after a highlighted pair makes the pair regular again.
                         f.RichTextBox1.Text = "f(x)"
                         f.RichTextBox1.Select(4, 0)
@@ -444,10 +445,7 @@ Public Class EditorTests
                         f.RichTextBox1.SelectedText = "z"
                         Assert.Equal("f(x) z", Text(f))
                         shown.Rtf = f.RichTextBox1.Rtf
-                        Assert.DoesNotContain(True, Enumerable.Range(0, 6).Select(Function(i)
-                                                                                      shown.Select(i, 1)
-                                                                                      Return shown.SelectionFont.Bold
-                                                                                  End Function))
+                        Assert.DoesNotContain(True, Enumerable.Range(0, 6).Select(bold))
                         f.HtmlToolStripMenuItem.PerformClick()
                         f.RichTextBox1.Text = "<b>hi</b>"
                         Press(f, Keys.Enter)
