@@ -182,13 +182,15 @@ namespace Mono.WebKit
             {
                 // Off the UI thread, like the real engines; the result comes back through the
                 // control's message loop, so Navigate returns before Navigated and DocumentCompleted.
-                ThreadPool.QueueUserWorkItem(_ =>
+                // A thread of its own, not a pool thread: the fetch waits on pool threads, so several
+                // tabs loading at once (Mono reloads them all when a dialog opens) starved the pool.
+                new Thread(() =>
                 {
                     string text;
                     string final = Fetch(url, out text);
                     try { host.BeginInvoke((Action)(() => Finish(id, final, text, historyIndex))); }
                     catch (Exception) { } // the control is gone: nobody waits for the page
-                });
+                }) { IsBackground = true }.Start();
             }
             else
             {

@@ -11,10 +11,13 @@ Imports MultiDoc_web
 Module Program
     ''' <summary>
     ''' The window reads multidoc.ini beside the running program, which here is the test host, so
-    ''' an empty one is laid there first, as the build lays one beside MultiDocweb.exe.
+    ''' an empty one is laid there first, as the build lays one beside MultiDocweb.exe. Every http
+    ''' address but 127.0.0.1 goes to a proxy on a closed port, so the home page each start opens
+    ''' fails at once and no name lookup leaves the machine.
     ''' </summary>
     Public Function Start() As Form1
         IO.File.WriteAllText(IO.Path.Combine(Application.StartupPath, "multidoc.ini"), "")
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & FreePort() & "/", True)
         Dim f As New Form1
         f.Show()
         Application.DoEvents()

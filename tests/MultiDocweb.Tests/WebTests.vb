@@ -338,20 +338,17 @@ End Class
 ' What the web tests share.
 Friend Module WebTestKit
     Private ReadOnly Pages As String = Path.Combine(Path.GetTempPath(), "mdweb-tests-" & Process.GetCurrentProcess().Id)
-    Private ReadOnly NoProxy As IWebProxy = WebRequest.DefaultWebProxy
 
     ' Starts the window, runs the body on it and closes it; then puts back the named settings,
     ' which the tests of other jobs share.
     Sub Web(ByVal body As Action(Of Form1), ByVal ParamArray kept() As String)
         Dim old As Object() = kept.Select(Function(n) Setting()(n)).ToArray()
-        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & FreePort() & "/", True)
         Dim f As Form1 = Start()
         Try
             Settle(f)
             body(f)
         Finally
             Quit(f)
-            WebRequest.DefaultWebProxy = NoProxy
             If Directory.Exists(Pages) Then Directory.Delete(Pages, True)
             For i As Integer = 0 To kept.Length - 1
                 Setting()(kept(i)) = old(i)
