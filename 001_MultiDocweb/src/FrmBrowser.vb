@@ -290,7 +290,7 @@ Public Class FrmBrowser
         Else
             txrt = Url
         End If
-        Dim BT As New ToolStripButton(txrt, _BlockedDropDown.Image)
+        Dim BT As New ToolStripMenuItem(txrt, _BlockedDropDown.Image)
         With BT
             .DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
             .Tag = Url

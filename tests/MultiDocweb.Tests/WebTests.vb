@@ -181,7 +181,7 @@ Public Class WebTests
                 Assert.Equal("Blocked(1)", fb._BlockedDropDown.Text)
                 Dim blocked As ToolStripItem = fb._BlockedDropDown.DropDownItems(0)
                 Assert.Equal(Mid(p, 1, 30) & "...", blocked.Text)
-                Run(fb, "_BlockedDropDown_DropDownItemClicked", fb._BlockedDropDown, New ToolStripItemClickedEventArgs(blocked))
+                blocked.PerformClick()
                 Assert.Equal(p, Cur(f).Url.AbsoluteUri)
                 Assert.Equal("Blocked(0)", fb._BlockedDropDown.Text)
                 Setting.Popup_BlockT = 0
