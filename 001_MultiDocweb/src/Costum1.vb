@@ -1,8 +1,12 @@
 Public Class Costum1
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        ' Text converts implicitly to Integer; non-numeric text throws here, keeping the dialog
-        ' open, and a bad bullet value leaves the new margin applied.
+        ' Both boxes are checked before either is applied; a value that is not a number keeps the
+        ' dialog open and changes nothing.
+        If Not IsNumeric(C_Right_margin.Text) Or Not IsNumeric(C_Bullet.Text) Then
+            MsgBox("The margin and the bullet indent must be numbers")
+            Exit Sub
+        End If
         frm1.RichTextBox1.RightMargin = C_Right_margin.Text
         frm1.RichTextBox1.BulletIndent = C_Bullet.Text
         Me.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -74,8 +74,9 @@ Public Class FileType
         WshShell.regwrite("HKCR\" & EXT & "\", FileType)
         WshShell.regwrite("HKCR\" & FileType & "\", Desc)
         WshShell.regwrite("HKCR\" & FileType & "\DefaultIcon\", FileName)
-        ' The shell replaces %L with the long path of the file being opened.
-        WshShell.regwrite("HKCR\" & FileType & "\shell\open\command\", FileName & " %L")
+        ' The shell replaces %L with the long path of the file being opened, quoted as it may
+        ' hold spaces.
+        WshShell.regwrite("HKCR\" & FileType & "\shell\open\command\", FileName & " ""%L""")
 
         ' If this value is absent the delete fails and the error is ignored.
         WshShell.regdelete("HKCU\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\" & EXT & "\Application")
@@ -99,7 +100,10 @@ Public Class FileType
         WshShell.regwrite("HKCR\" & EXT & "\", FileType)
         WshShell.regwrite("HKCR\" & FileType & "\", Desc)
         WshShell.regwrite("HKCR\" & FileType & "\DefaultIcon\", FileName)
-        WshShell.regwrite("HKCR\" & FileType & "\shell\open\command\", FileName & " %L")
+        WshShell.regwrite("HKCR\" & FileType & "\shell\open\command\", FileName & " ""%L""")
+        ' A scheme is a protocol handler only with the "URL Protocol" value and its own command.
+        WshShell.regwrite("HKCR\" & EXT & "\URL Protocol", "")
+        WshShell.regwrite("HKCR\" & EXT & "\shell\open\command\", FileName & " ""%L""")
 
         WshShell.regdelete("HKCU\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\" & EXT & "\Application")
         WshShell.regwrite("HKCU\Software\Microsoft\Windows\CurrentVersion\Explorer\FileExts\" & EXT & "\Application", FileName)

@@ -133,13 +133,12 @@ Partial Public Class Form1
         With OnTopToolStripMenuItem
             Dim rect As Rectangle = New Rectangle(Me.Location.X, Me.Location.Y,
                 Me.Size.Width, Me.Size.Height)
-            Dim m As Integer = 8
             If .Checked Then
                 ' Flags of 0 make SetWindowPos apply the given position and size as well as the
-                ' z-order.
-                SetWindowPos(Me.Handle, HWND_TOPMOST, rect.X, rect.Y, rect.X + Me.Width - m, rect.Y + Me.Height - m - 5, 0)
+                ' z-order; the window keeps its own.
+                SetWindowPos(Me.Handle, HWND_TOPMOST, rect.X, rect.Y, rect.Width, rect.Height, 0)
             Else
-                SetWindowPos(Me.Handle, HWND_NOTOPMOST, rect.X, rect.Y, rect.X + Me.Width - m, rect.Y + Me.Height - m - 5, 0)
+                SetWindowPos(Me.Handle, HWND_NOTOPMOST, rect.X, rect.Y, rect.Width, rect.Height, 0)
 
             End If
             My.Settings.Option_OnTop = .Checked
@@ -289,7 +288,7 @@ Partial Public Class Form1
     Private Sub RichTextBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles RichTextBox1.DragEnter
         Dim info As Object
         info = e.Data.GetDataPresent(DataFormats.FileDrop)
-        If info IsNot Nothing Then
+        If CBool(info) Then
             e.Effect = DragDropEffects.All
         Else
             e.Effect = DragDropEffects.None

@@ -6,6 +6,8 @@ Partial Public Class Form1
     Private Sub C_Blod_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C_Blod.Click
         Dim newFont As System.Drawing.Font
         newFont = RichTextBox1.SelectionFont
+        ' A selection over several fonts has no SelectionFont and is left as it is.
+        If newFont Is Nothing Then Exit Sub
         ' The new style is rebuilt from the other two flags, so toggling bold keeps italic and
         ' underline. New Font(prototype, style) keeps the family and size.
         If newFont.Bold Then
@@ -37,6 +39,7 @@ Partial Public Class Form1
     Private Sub C_Italic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C_Italic.Click
         Dim newFont As System.Drawing.Font
         newFont = RichTextBox1.SelectionFont
+        If newFont Is Nothing Then Exit Sub
         If newFont.Italic Then
             If newFont.Underline And Not newFont.Bold Then
                 newFont = New Font(newFont, FontStyle.Underline)
@@ -65,6 +68,7 @@ Partial Public Class Form1
     Private Sub C_Underline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C_Underline.Click
         Dim newFont As System.Drawing.Font
         newFont = RichTextBox1.SelectionFont
+        If newFont Is Nothing Then Exit Sub
         If newFont.Underline Then
             If newFont.Bold And Not newFont.Italic Then
                 newFont = New Font(newFont, FontStyle.Bold)
@@ -207,9 +211,10 @@ Partial Public Class Form1
     End Sub
 
     Sub cmd(ByVal command As String)
-        ' Any argument containing "/" is taken as a switch and must match one of the cases
-        ' exactly. An unknown switch only creates the first text document.
-        If Not command.Contains("/") Then
+        ' Any argument containing "/", other than an address with "://", is taken as a switch and
+        ' must match one of the cases exactly. An unknown switch only creates the first text
+        ' document.
+        If Not command.Contains("/") Or command.Contains("://") Then
             Dim arg As String = Replace(command, """", "")
             ' The last three characters of the argument serve as the extension, e.g. "notes.txt"
             ' gives "txt". Mid needs a start of 1 or more, so the argument must be at least three
@@ -281,7 +286,7 @@ Partial Public Class Form1
                         open_url(arg)
                         frm1.T_Switch(Form1.D_Action.html)
                         Web_handle = True
-                    Case Is = "html"
+                    Case Is = "html", Is = "tml"
                         W_New_Create(arg, "New Tab")
                         frm1.T_Switch(Form1.D_Action.html)
                         Web_handle = True
@@ -504,7 +509,7 @@ Partial Public Class Form1
     End Function
     Private Sub C_PoliceBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C_PoliceBox.SelectedIndexChanged
         Dim t As String = C_PoliceBox.Text
-        If is_font(t) Then
+        If is_font(t) And RichTextBox1.SelectionFont IsNot Nothing Then
             ' Only the family changes; size, style, unit and character set are carried over from
             ' the current selection.
             RichTextBox1.SelectionFont = New Font(t, RichTextBox1.SelectionFont.Size, RichTextBox1.SelectionFont.Style, RichTextBox1.SelectionFont.Unit, RichTextBox1.SelectionFont.GdiCharSet)
@@ -540,8 +545,9 @@ Partial Public Class Form1
 
     Private Sub C_SizeBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles C_SizeBox.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' The size is applied only when Enter is pressed, and only for non-empty numeric text.
-            If C_SizeBox.Text <> "" And isinteger(C_SizeBox.Text) Then
+            ' The size is applied only when Enter is pressed, only for a positive number, and only
+            ' to a selection in one font.
+            If C_SizeBox.Text <> "" And isinteger(C_SizeBox.Text) AndAlso C_SizeBox.Text > 0 And RichTextBox1.SelectionFont IsNot Nothing Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont.Name, C_SizeBox.Text, RichTextBox1.SelectionFont.Style, RichTextBox1.SelectionFont.Unit, RichTextBox1.SelectionFont.GdiCharSet)
             End If
         End If

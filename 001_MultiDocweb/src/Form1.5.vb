@@ -14,7 +14,8 @@ Partial Public Class Form1
 
     Private Sub C_SizeBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles C_SizeBox.SelectedIndexChanged
         ' Keeps the selection's font name, style, unit and character set and only takes the size
-        ' from the combo box text.
+        ' from the combo box text. A selection over several fonts has none and is left as it is.
+        If RichTextBox1.SelectionFont Is Nothing Then Exit Sub
         RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont.Name, C_SizeBox.Text, RichTextBox1.SelectionFont.Style, RichTextBox1.SelectionFont.Unit, RichTextBox1.SelectionFont.GdiCharSet)
         RichTextBox1.Focus()
     End Sub
@@ -439,6 +440,10 @@ Partial Public Class Form1
                     l = 1
                 Case "rtf", "doc"
                     l = 0
+                Case "1sf", "2sf"
+                    save_encrypted(False)
+                    s_el(s)
+                    Exit Sub
                 Case Else
                     l = 4
             End Select
@@ -542,6 +547,7 @@ Partial Public Class Form1
             End If
         Next
         RichTextBox1.Rtf = r.Rtf
+        r.Dispose()
         RichTextBox1.SelectionStart = Cur
         Status1.Text = "Redy."
     End Sub

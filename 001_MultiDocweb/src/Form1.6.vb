@@ -59,8 +59,10 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Invalid password")
                 End Try
-                ' Protected files return here, so r_add and s_mod below run only for files loaded
-                ' through LoadFile.
+                ' Protected files return here, after the recent list and the modified mark that
+                ' the other files get below.
+                r_add(g_name(fpath), fpath)
+                s_mod(curent, False)
                 Exit Sub
             Else
                 s_new(g_name(fpath), fpath)
@@ -520,6 +522,8 @@ Partial Public Class Form1
                     For Each B As ToolStripItem In Preset1.DropDownItems
                         If B.Name = a Then Preset1.DropDownItems.Remove(B) : Exit For
                     Next
+                Else
+                    Exit Sub
                 End If
             End If
             With Preset1.DropDownItems

@@ -381,9 +381,8 @@ Partial Public Class Form1
             Dim li As ListViewItem = ListView2.SelectedItems(0)
             If MsgBox("are you sure you wanth to delete this favorite?", MsgBoxStyle.YesNo, "Delete favorite?") = MsgBoxResult.Yes Then
                 If li.ImageIndex = 2 Then File.Delete(li.Tag)
-                ' Directory.Delete without the recursive flag throws IOException if the folder is
-                ' not empty.
-                If li.ImageIndex = 1 Then Directory.Delete(li.Tag)
+                ' A folder is deleted with the favorites in it.
+                If li.ImageIndex = 1 Then Directory.Delete(li.Tag, True)
                 fav()
             End If
         End If
@@ -428,9 +427,9 @@ Partial Public Class Form1
         If (M_mode = D_Action.html) Or (M_Style = D_style.split) Then
             If sender Is W_curent Then
                 ' The progress values are Long and are narrowed with CInt for the
-                ' ToolStripProgressBar.
+                ' ToolStripProgressBar; -1 (done) and values past the maximum are kept in range.
                 ProgressBar1.Maximum = CInt(e.MaximumProgress)
-                ProgressBar1.Value = CInt(e.CurrentProgress)
+                ProgressBar1.Value = Math.Max(0, Math.Min(CInt(e.CurrentProgress), ProgressBar1.Maximum))
             End If
         End If
     End Sub
@@ -612,6 +611,7 @@ Partial Public Class Form1
                 If ToolStripButton5.Checked Then
                     Dim g As Graphics = Graphics.FromImage(b)
                     g.CopyFromScreen(wb.PointToScreen(New Point(0, 0)).X, wb.PointToScreen(New Point(0, 0)).Y, 0, 0, b.Size)
+                    g.Dispose()
                 End If
             End If
 

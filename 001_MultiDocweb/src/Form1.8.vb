@@ -154,7 +154,7 @@ Partial Public Class Form1
         ' line is used. "URL=x" opens "x" in a new tab that is added to history.
         For a = 0 To UBound(t)
             If t(a).Contains("URL=") And Not t(a).Contains("BASEURL=") Then
-                t(a) = Replace(t(a), "URL=", "")
+                t(a) = Mid(t(a), InStr(t(a), "URL=") + 4)
                 Whistory.addBrowser(W_New_Create(t(a), "FAV"))
                 Exit For
             End If
@@ -359,7 +359,7 @@ Partial Public Class Form1
     Private Sub ToolStripTextBox1_KeyDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ToolStripTextBox1.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' The box is cleared once the search tab is opened.
-            W_New_Create("http://www.google.ca/search?sourceid=navclient&q=" & ToolStripTextBox1.Text, "Google Search")
+            W_New_Create("http://www.google.ca/search?sourceid=navclient&q=" & Uri.EscapeDataString(ToolStripTextBox1.Text), "Google Search")
             ToolStripTextBox1.Text = ""
         End If
     End Sub
@@ -760,7 +760,7 @@ Partial Public Class Form1
                     If parts(0) = name Then
                         If UBound(parts) > 0 Then
                             vars(i) = name & "◙" & value
-                            varr = Replace(varr, parts(0) & "◙" & parts(1), name & "◙" & value)
+                            varr = Replace(varr, "♂" & parts(0) & "◙" & parts(1) & "♂", "♂" & name & "◙" & value & "♂")
                             vars = Split(varr, "♂")
                         End If
                     End If
@@ -772,7 +772,7 @@ Partial Public Class Form1
                 Dim value = var_get(name)
                 ' Removes the whole entry including its terminator. The value from var_get is
                 ' needed to build the exact text to remove.
-                varr = Replace(varr, name & "◙" & value & "♂", "")
+                varr = Replace(varr, "♂" & name & "◙" & value & "♂", "♂")
                 vars = Split(varr, "♂")
             End If
         End Sub

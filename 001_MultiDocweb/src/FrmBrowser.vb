@@ -253,7 +253,7 @@ Public Class FrmBrowser
     ''' which is read only while checked.
     ''' </summary>
     Private Sub _LockUrl_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _LockUrl.CheckStateChanged
-        If _LockUrl.Checked Then
+        If _LockUrl.Checked And ExBrowser1.Url IsNot Nothing Then
             DUrl = ExBrowser1.Url.AbsoluteUri
         End If
     End Sub
@@ -275,6 +275,7 @@ Public Class FrmBrowser
 
                         e.Cancel = True
                     End If
+                    f.Dispose()
                 End If
             End If
         End If

@@ -161,6 +161,11 @@ Public Class FrmSetings
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' A time-out that Save reads must be a number; otherwise the dialog stays open unsaved.
+        If (W_PoPup_ask.Checked And Not IsNumeric(W_PoPup_TimeOut.Text)) Or (Not W_Nav_DontAsk.Checked And Not IsNumeric(W_Nav_TimeOut.Text)) Then
+            MsgBox("The time-out must be a number of seconds")
+            Exit Sub
+        End If
         Save()
         Close()
     End Sub

@@ -71,6 +71,7 @@ Public Class P_Col_History
         Next
         hash.Clear()
         hash = New System.Collections.Hashtable
+        icount = 0
     End Sub
 
     Public ReadOnly Property Keys() As ICollection
@@ -114,6 +115,7 @@ Public Class P_Col_History
     Public Sub removeFirst(ByVal Value As Integer)
         If Value >= (icount - 1) Then
             hash.Clear()
+            icount = 0
         ElseIf Value < (icount - 1) Then
             Dim h As New Hashtable
             Dim cnt As Integer = 0
@@ -128,15 +130,16 @@ Public Class P_Col_History
 
 
     ''' <summary>
-    ''' Returns the entries after the first one whose link matches url, skipping any with that same
-    ''' link. Returns Me when none qualify.
+    ''' Going from the newest entry to the oldest, returns the entries after the first one whose
+    ''' link matches url (the pages before it), skipping any with that same link. Returns Me when
+    ''' none qualify.
     ''' </summary>
     Public Function From(ByVal url As String) As P_Col_History
         Dim hist As P_Col_History = New P_Col_History
         Dim inel As Boolean = False
         Dim itm As PreviewItem
-        For Each j As PreviewItem In Values
-            itm = CType(j, PreviewItem)
+        For j As Integer = icount - 1 To 0 Step -1
+            itm = Me.item(j)
             If inel And itm.Link <> url Then
                 hist.add(itm)
             End If

@@ -22,8 +22,10 @@ Public Class Word
         P1.Maximum = Len(txt)
         ReDim Z(255)
         For i = 1 To Len(txt)
-            ' Z has slots 0 to 255, indexed by each character's Asc code.
-            Z(Asc(Mid(txt, i, 1))) = Z(Asc(Mid(txt, i, 1))) + 1
+            ' Z has slots 0 to 255, indexed by each character's Asc code; a double-byte code is
+            ' outside them and not counted.
+            Dim a As Integer = Asc(Mid(txt, i, 1))
+            If a >= 0 And a <= 255 Then Z(a) = Z(a) + 1
 
             P1.Value = i
             P1.PerformLayout()

@@ -83,6 +83,7 @@ Public Class CollapsibleGroupBox
             .Height = Me.Height
             .Width = Me.Width - 8
         End With
+        MyBase.OnSizeChanged(e)
     End Sub
 
     Private Sub CollapsibleGroupBox_ControlAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Me.ControlAdded

@@ -308,6 +308,16 @@ Public Class EditorTests
                     r.Select(1, 3)
                     f.CopyToolStripMenuItem.PerformClick()
                     Assert.Equal("two", Clipboard.GetText())
+                    ' A selection over bold and regular text has no SelectionFont here: nothing changes.
+                    r.Text = "aa bb"
+                    r.Select(0, 2)
+                    f.C_Blod.PerformClick()
+                    r.Select(0, 5)
+                    Assert.Null(r.SelectionFont)
+                    f.C_Blod.PerformClick()
+                    f.C_SizeBox.SelectedIndex = 0
+                    r.Select(3, 2)
+                    Assert.False(r.SelectionFont.Bold)
                 End Sub)
     End Sub
 
@@ -371,6 +381,8 @@ Public Class EditorTests
                     f.RichTextBox1.Select(3, 0)
                     f.Preset1.DropDownItems("p1").PerformClick()
                     Assert.Equal("sigsig", Text(f))
+                    Answering(Sub() f.Button15.PerformClick(), Typed("p1"), Click("No"))
+                    Assert.Equal(1, f.Preset1.DropDownItems.Count)
                     Dim file = Made("p.preset")
                     Answering(Sub() f.Button17.PerformClick(), AllTicked(), Picked(file))
                     Assert.StartsWith("p1◙{\rtf", IO.File.ReadAllText(file))
@@ -471,6 +483,16 @@ Public Class EditorTests
                             Run(w, "Timer1_Tick", w.Timer1, EventArgs.Empty)
                             Assert.StartsWith(c(1), w.Label1.Text)
                         Next
+                        ' Under a double-byte code page a character's Asc code is beyond the table.
+                        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ja-JP")
+                        Try
+                            f.RichTextBox1.Text = "日本 語"
+                            Run(w, "Timer1_Tick", w.Timer1, EventArgs.Empty)
+                            Assert.StartsWith("Word Count:  2", w.Label1.Text)
+                        Finally
+                            Threading.Thread.CurrentThread.CurrentCulture = culture
+                        End Try
                     Finally
                         w.Close()
                     End Try
@@ -483,6 +505,9 @@ Public Class EditorTests
                     f.CustomiseToolStripMenuItem.PerformClick()
                     Dim c = Application.OpenForms.OfType(Of Costum1).Single()
                     c.C_Right_margin.Text = "300"
+                    c.C_Bullet.Text = "x"
+                    Answering(Sub() c.OK_Button.PerformClick(), Click("OK"))
+                    Assert.Equal({0, False}, {f.RichTextBox1.RightMargin, c.IsDisposed})
                     c.C_Bullet.Text = "20"
                     c.OK_Button.PerformClick()
                     Assert.Equal({300, 20}, {f.RichTextBox1.RightMargin, f.RichTextBox1.BulletIndent})
@@ -533,6 +558,12 @@ Public Class EditorTests
                     Answering(Sub() Press(f, Keys.Control Or Keys.S), Typed("pw"), Click("OK"))
                     Answering(Sub() f.open(locked), Typed("pw"))
                     Assert.Equal("changed", Text(f))
+                    f.RichTextBox1.Text = "closed"
+                    Answering(Sub() f.Close(), Click("Save(s) and Exit"), Typed("pw"), Click("OK"))
+                    Assert.DoesNotContain("closed", File.ReadAllText(locked))
+                    f.Visible = True
+                    Answering(Sub() f.open(locked), Typed("pw"))
+                    Assert.Equal("closed", Text(f))
                     heard = Answering(Sub() f.open(locked), Typed(""), Click("OK"))
                     Assert.Equal("Password invalid", heard.Last())
                 End Sub)

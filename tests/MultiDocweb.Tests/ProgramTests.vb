@@ -16,6 +16,10 @@ Public Class ProgramTests
             Dim s As New FrmSetings
             s.Show()
             Assert.Equal("7", s.W_Nav_TimeOut.Text)
+            ' A time-out that is not a number keeps the dialog open and stores nothing.
+            s.W_Nav_TimeOut.Text = "soon"
+            Answering(Sub() s.Button1.PerformClick(), Click("OK"))
+            Assert.Equal({7, False}, {MultiDoc_web.My.MySettings.Default.Nav_BlockT, s.IsDisposed})
             s.W_NewTab.Text = "about:blank"
             s.W_Nav_DontAsk.Checked = True
             s.Button1.PerformClick()
@@ -28,6 +32,7 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub FileTypeDialogAssociatesTheCheckedTypesAndProtocols()
+        Registry.ClassesRoot.DeleteSubKeyTree("ftp", False)
         Dim f As Form1 = Start()
         Try
             Dim t As New FileType
@@ -41,8 +46,11 @@ Public Class ProgramTests
             t.CheckBox13.Checked = True
             t.Button3.PerformClick()
             Assert.Equal("MultiDoc.txt", Registry.ClassesRoot.OpenSubKey(".txt").GetValue(""))
-            Assert.Contains(Application.ExecutablePath, CStr(Registry.ClassesRoot.OpenSubKey("MultiDoc.txt\shell\open\command").GetValue("")))
+            Dim open As String = """" & Application.ExecutablePath & """ ""%L"""
+            Assert.Equal(open, Registry.ClassesRoot.OpenSubKey("MultiDoc.txt\shell\open\command").GetValue(""))
             Assert.Equal("MultiDoc.ftp", Registry.ClassesRoot.OpenSubKey("ftp").GetValue(""))
+            Assert.Equal("", Registry.ClassesRoot.OpenSubKey("ftp").GetValue("URL Protocol"))
+            Assert.Equal(open, Registry.ClassesRoot.OpenSubKey("ftp\shell\open\command").GetValue(""))
             Assert.True(MultiDoc_web.My.MySettings.Default.Startup)
             Assert.Equal(1, MultiDoc_web.My.MySettings.Default.StartUp_ShowHide)
             Assert.True(t.IsDisposed)
@@ -111,6 +119,12 @@ Public Class ProgramTests
             Assert.False(f.Visible)
             f.cmd("/show")
             Assert.True(f.Visible)
+            ' An address opens in a new tab, and so does an .html file, which the editor leaves.
+            Dim tabs As Integer = f.TabControl1.TabPages.Count, docs As Integer = f.Bar1.Items.Count
+            f.cmd("http://127.0.0.1:" & FreePort() & "/p4")
+            Assert.Equal(tabs + 1, f.TabControl1.TabPages.Count)
+            f.cmd(New Uri(Page("p4", "Four")).LocalPath.Replace("/", "\"))
+            Assert.Equal({tabs + 2, docs}, {f.TabControl1.TabPages.Count, f.Bar1.Items.Count})
         Finally
             Quit(f)
         End Try

@@ -100,6 +100,7 @@ Public Class RuleTests
         h.removeFirst(2)
         Assert.Equal({"l2", "l3", "l4"}, links(h))
         h.removeFirst(2)
+        Assert.Equal(0, h.count)
         Assert.Null(h(0))
     End Sub
 End Class

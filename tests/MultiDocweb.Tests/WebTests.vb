@@ -112,9 +112,14 @@ Public Class WebTests
                     Assert.True(Until(Function() items().Any(Function(i) i.Text = name And i.ImageIndex = 2)))
                     Until(Function() False, 1000)
                     Assert.Equal(items().Count(), items().Select(Function(i) CStr(i.Tag)).Distinct().Count())
+                    ' A folder goes with the favorites in it.
+                    items().Single(Function(i) CStr(i.Tag) = dir).Selected = True
+                    Answer(Of Form)(Sub(d) d.DialogResult = DialogResult.Yes, "Delete favorite?")
+                    f.ToolStripButton12.PerformClick()
+                    Assert.False(Directory.Exists(dir))
                 End Sub)
         Finally
-            Directory.Delete(dir, True)
+            If Directory.Exists(dir) Then Directory.Delete(dir, True)
             File.Delete(dir & ".url")
         End Try
     End Sub
@@ -309,6 +314,9 @@ Public Class WebTests
                     Assert.Subset(New HashSet(Of Icon)(Module1.Icons), frames)
                     Assert.False(fb.Timer1.Enabled)
                     Assert.Same(still, fb.TP.Icon)
+                    ' The Windows engine reports -1 once a page is done.
+                    Run(f, "web_progress", b, New WebBrowserProgressChangedEventArgs(-1, 100))
+                    Assert.Equal(0, f.ProgressBar1.Value)
                 End Using
             End Sub)
     End Sub
