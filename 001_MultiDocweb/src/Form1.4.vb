@@ -286,7 +286,7 @@ Partial Public Class Form1
                         open_url(arg)
                         frm1.T_Switch(Form1.D_Action.html)
                         Web_handle = True
-                    Case Is = "html", Is = "tml"
+                    Case Is = "html", Is = "tml" ' "page.html" gives "tml"
                         W_New_Create(arg, "New Tab")
                         frm1.T_Switch(Form1.D_Action.html)
                         Web_handle = True
