@@ -547,7 +547,7 @@ Partial Public Class Form1
         If e.KeyCode = Keys.Enter Then
             ' The size is applied only when Enter is pressed, only for a positive number, and only
             ' to a selection in one font.
-            If C_SizeBox.Text <> "" And isinteger(C_SizeBox.Text) AndAlso C_SizeBox.Text > 0 And RichTextBox1.SelectionFont IsNot Nothing Then
+            If C_SizeBox.Text <> "" And isinteger(C_SizeBox.Text) And Val(C_SizeBox.Text) > 0 And RichTextBox1.SelectionFont IsNot Nothing Then
                 RichTextBox1.SelectionFont = New Font(RichTextBox1.SelectionFont.Name, C_SizeBox.Text, RichTextBox1.SelectionFont.Style, RichTextBox1.SelectionFont.Unit, RichTextBox1.SelectionFont.GdiCharSet)
             End If
         End If

@@ -59,11 +59,8 @@ Partial Public Class Form1
                 Catch
                     MsgBox("Invalid password")
                 End Try
-                ' Protected files return here, after the recent list and the modified mark that
-                ' the other files get below.
-                r_add(g_name(fpath), fpath)
-                s_mod(curent, False)
-                Exit Sub
+                ' Protected files go on to the recent list and the modified mark below, as the
+                ' other files do.
             Else
                 s_new(g_name(fpath), fpath)
 
