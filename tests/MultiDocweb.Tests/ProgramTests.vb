@@ -63,7 +63,7 @@ Public Class ProgramTests
     Public Sub SettingsKeepTheirDefaultsThroughTheFirstSaveAndARestart()
         ' As on a fresh home folder: the test host's stored settings are removed.
         Dim local As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
-        For Each stored In IO.Directory.GetFiles(local, "user.config", IO.SearchOption.AllDirectories).Where(Function(c) c.Contains("MultiDocweb.Tests"))
+        For Each stored In IO.Directory.GetFiles(local, "user.config", IO.SearchOption.AllDirectories).Where(Function(c) c.Contains(IO.Path.GetFileName(Application.ExecutablePath)))
             IO.File.Delete(stored)
         Next
         MultiDoc_web.My.MySettings.Default.Reload()
