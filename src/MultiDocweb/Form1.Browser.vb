@@ -255,11 +255,11 @@ Partial Public Class Form1
 #End Region
 
 
-    Private Sub ToolStripSplitButton1_ButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles W_B_Back.ButtonClick
+    Private Sub W_B_Back_ButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles W_B_Back.ButtonClick
         W_curent.GoBack()
     End Sub
 
-    Private Sub ToolStripSplitButton2_ButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles W_B_Next.Click
+    Private Sub W_B_Next_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles W_B_Next.Click
         W_curent.GoForward()
     End Sub
 

@@ -131,18 +131,18 @@ Partial Public Class Form1
             End If
         Next
 
-        If v.var_exists(nam) Then
+        If docs.var_exists(nam) Then
             curent = nam
             bod = True
             ' bod is True while the editor text is replaced in code.
-            RichTextBox1.Rtf = v.var_get(nam)
+            RichTextBox1.Rtf = docs.var_get(nam)
             bod = False
             modify_color = True
         Else
             curent = nam
             bod = True
             RichTextBox1.Text = ""
-            v.var_add(nam, RichTextBox1.Rtf)
+            docs.var_add(nam, RichTextBox1.Rtf)
             bod = False
             modify_color = True
         End If
@@ -175,7 +175,7 @@ Partial Public Class Form1
         t.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
         AddHandler t.MouseUp, AddressOf bt_click
 
-        v.var_add(name, RichTextBox1.Rtf)
+        docs.var_add(name, RichTextBox1.Rtf)
         Bar1.Items.Add(t)
         s_el(t.Name)
     End Sub
@@ -256,7 +256,7 @@ Partial Public Class Form1
 
     Public Sub rref()
         'sauvgarder le contenu du document pour eviter de le perdre
-        If curent <> "" Then v.var_add(curent, RichTextBox1.Rtf)
+        If curent <> "" Then docs.var_add(curent, RichTextBox1.Rtf)
     End Sub
 
 #Region "Functions"
@@ -372,12 +372,12 @@ Partial Public Class Form1
         ' Closing the last tab clears both stores and opens a fresh document, so the bar is never
         ' left empty.
         If Bar1.Items.Count = 0 Then
-            v.int()
+            docs.int()
             sav.int()
             s_new()
 
         Else
-            v.var_delete(name)
+            docs.var_delete(name)
             sav.var_delete(name)
             curent = Bar1.Items(0).Name
             s_el(Bar1.Items(0).Name)

@@ -433,7 +433,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Col_Text.Click
+    Private Sub Col_Text_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Col_Text.Click
         ' The dialog starts on the selection's current colour, and the swatch changes only when OK
         ' is pressed.
         Color1.Color = RichTextBox1.SelectionColor
@@ -444,7 +444,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Col_Back.Click
+    Private Sub Col_Back_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Col_Back.Click
         Color1.Color = RichTextBox1.SelectionBackColor
         If Color1.ShowDialog = Windows.Forms.DialogResult.OK Then
             RichTextBox1.SelectionBackColor = Color1.Color

@@ -393,7 +393,7 @@ Partial Public Class Form1
         If My.Settings.G_Rem_Size = True Then
             Me.Size = My.Settings.Size
         End If
-        v.int()
+        docs.int()
         sav.int()
         preset.int()
         With My.Settings

@@ -65,7 +65,7 @@ Partial Public Class Form1
     Sub _Reset()
         TabControl1.TabPages.Clear()
         Bar1.Items.Clear()
-        v.int()
+        docs.int()
         sav.int()
         Whistory.clear()
         last = 0
@@ -327,12 +327,12 @@ Partial Public Class Form1
                     ' Closing the last tab resets both stores and opens a fresh blank document, so
                     ' the bar is never left empty.
                     If Bar1.Items.Count = 0 Then
-                        v.int()
+                        docs.int()
                         sav.int()
                         s_new("", "")
                         Return
                     End If
-                    v.var_delete(cur)
+                    docs.var_delete(cur)
                     sav.var_delete(cur)
                     ' After the closed document's stored entries are deleted, the first remaining
                     ' tab becomes current.

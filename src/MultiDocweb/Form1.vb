@@ -85,7 +85,7 @@ Partial Public Class Form1
     Private W_curent As exBrowser
 
     Private modify_color As Boolean
-    Private v As Var
+    Private docs As Var
     Private sav As Var
 
     Private F_Code_last As S_Code ' The last copy code in the tree of the multidoc  

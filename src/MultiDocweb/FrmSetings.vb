@@ -143,15 +143,15 @@ Public Class FrmSetings
 
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_AutoLoadPreset_Bool.CheckedChanged
+    Private Sub T_AutoLoadPreset_Bool_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T_AutoLoadPreset_Bool.CheckedChanged
         T_AutoLoadPreset_Path.Enabled = T_AutoLoadPreset_Bool.Checked
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles W_PoPup_ask.CheckedChanged
+    Private Sub W_PoPup_ask_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles W_PoPup_ask.CheckedChanged
         W_PoPup_TimeOut.Enabled = W_PoPup_ask.Checked
     End Sub
 
-    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles W_Nav_Ask.CheckedChanged
+    Private Sub W_Nav_Ask_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles W_Nav_Ask.CheckedChanged
         W_Nav_TimeOut.Enabled = W_Nav_Ask.Checked
     End Sub
 

@@ -11,11 +11,11 @@ Public Class exBrowser
     Private cookie As AxHost.ConnectionPointCookie
 
     ''' <summary>
-    ''' Connects Events to the browser, whose NewWindow3 names the new window's address.
+    ''' Connects an EventSink to the browser, whose NewWindow3 names the new window's address.
     ''' </summary>
     Protected Overrides Sub CreateSink()
         MyBase.CreateSink()
-        cookie = New AxHost.ConnectionPointCookie(ActiveXInstance, New Events(Me), GetType(DWebBrowserEvents2))
+        cookie = New AxHost.ConnectionPointCookie(ActiveXInstance, New EventSink(Me), GetType(DWebBrowserEvents2))
     End Sub
 
     Protected Overrides Sub DetachSink()
@@ -60,7 +60,7 @@ Public Class exBrowser
     ''' The sink: NewWindow3 raises NewWindowExtended with the address and the page that asks, and
     ''' carries its Cancel back.
     ''' </summary>
-    Public Class Events
+    Public Class EventSink
         Inherits Runtime.InteropServices.StandardOleMarshalObject
         Implements DWebBrowserEvents2
         Private ReadOnly browser As exBrowser

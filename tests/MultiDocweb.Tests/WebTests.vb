@@ -179,7 +179,7 @@ Public Class WebTests
                 Dim p As String = Page("w8-a-popup-with-a-rather-long-name", "Popup"), p2 As String = Page("w8b", "Allowed")
                 Setting.Popup_BlockT = 1
                 ' What the Windows engine calls for window.open once the sink is connected; Mono never does.
-                CType(New exBrowser.Events(opener), exBrowser.DWebBrowserEvents2).NewWindow3(Nothing, ask.Cancel, 0, opener.Url.AbsoluteUri, p)
+                CType(New exBrowser.EventSink(opener), exBrowser.DWebBrowserEvents2).NewWindow3(Nothing, ask.Cancel, 0, opener.Url.AbsoluteUri, p)
                 Assert.True(ask.Cancel)
                 Dim dialog As FrmPopup = Application.OpenForms.OfType(Of FrmPopup)().Single()
                 Assert.True(Until(Function() dialog.IsDisposed, 3000))
@@ -191,7 +191,7 @@ Public Class WebTests
                 Assert.Equal("Blocked(0)", fb._BlockedDropDown.Text)
                 Setting.Popup_BlockT = 0
                 f.AlowPopupToolStripMenuItem.PerformClick() ' for the current tab, the reopened one
-                CType(New exBrowser.Events(Cur(f)), exBrowser.DWebBrowserEvents2).NewWindow3(Nothing, ask.Cancel, 0, p, p2)
+                CType(New exBrowser.EventSink(Cur(f)), exBrowser.DWebBrowserEvents2).NewWindow3(Nothing, ask.Cancel, 0, p, p2)
                 Assert.Equal(n + 2, f.TabControl1.TabPages.Count)
                 Assert.True(Until(Function() Cur(f).Url IsNot Nothing AndAlso Cur(f).Url.AbsoluteUri = p2))
                 Quit(f)
