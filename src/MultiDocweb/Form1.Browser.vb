@@ -541,11 +541,9 @@ Partial Public Class Form1
     Private Sub w_Tab_Change(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             Dim tp As MdiTabControl.TabPage = DirectCast(sender, MdiTabControl.TabPage)
-            Dim n As String
             Dim wb As exBrowser
             If Not tp Is W_n Then
                 wb = W_Get_Browser(tp)
-                n = wb.Name
                 If Not wb Is Nothing Then
                     W_upd(wb)
                     W_curent = wb
@@ -658,11 +656,10 @@ Partial Public Class Form1
     ''' Returns the stored settings for the browser, or Nothing when it has no entry.
     ''' </summary>
     Private Function _regx(ByVal browser As exBrowser) As B_Seting
-        Dim rs As New B_Seting
         If regx.ContainsKey(browser) Then
             Return regx(browser)
         Else
-            Return CType(Nothing, B_Seting)
+            Return Nothing
 
         End If
     End Function

@@ -567,11 +567,9 @@ Partial Public Class Form1
                 ' bold, then the caret is put back with a regular font so typing is not bold.
                 .SelectionStart = d - 1
                 .SelectionLength = 1
-                Dim x As String = .SelectedText
                 .SelectionFont = New Font(.SelectionFont, FontStyle.Bold)
                 .SelectionStart = s - 1
                 .SelectionLength = 1
-                x = .SelectedText
                 .SelectionFont = New Font(.SelectionFont, FontStyle.Bold)
                 .SelectionLength = 0
                 .SelectionStart = s
@@ -609,14 +607,12 @@ Partial Public Class Form1
                 If s < e Then
                     .SelectionStart = s
                     .SelectionLength = e - s + 1
-                    Dim x As String = .SelectedText
                     .SelectionFont = New Font(f, FontStyle.Regular)
                     .SelectionLength = 0
                     .SelectionStart = pos
                 Else
                     .SelectionStart = e
                     .SelectionLength = s - e + 1
-                    Dim x As String = .SelectedText
                     .SelectionFont = New Font(f, FontStyle.Regular)
                     .SelectionLength = 0
                     .SelectionStart = pos

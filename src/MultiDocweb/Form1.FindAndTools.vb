@@ -491,7 +491,6 @@ Partial Public Class Form1
 
     End Sub
     Private Sub del(ByVal name As String)
-        Dim chk As String = ""
         For Each B As ToolStripItem In Preset1.DropDownItems
             If B.Name = name Then
                 ' Exit Sub right after Remove means the loop never goes on over the collection it

@@ -119,8 +119,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Form1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
         ' Only file drops are accepted; any other drag shows the no-drop effect.
-        Dim o As Object = e.Data.GetDataPresent(DataFormats.FileDrop)
-        If CBool(o) Then
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.All
         Else
             e.Effect = DragDropEffects.None
@@ -186,7 +185,7 @@ Partial Public Class Form1
                         ProgressBar1.Maximum = i
                         For Each p As Windows.Forms.ListViewItem In .ListView1.CheckedItems
                             If p.Checked Then
-                                save(p.Name, (p.SubItems(1).Text))
+                                save(p.Name, p.SubItems(1).Text)
                                 ProgressBar1.Value += 1
                             End If
                         Next

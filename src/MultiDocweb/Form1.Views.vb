@@ -71,7 +71,7 @@ Partial Public Class Form1
         last = 0
         RichTextBox1.Clear()
         s_new("", "")
-        Whistory.addBrowser((W_New_Create("about:Tabs", "New Tab")))
+        Whistory.addBrowser(W_New_Create("about:Tabs", "New Tab"))
 
 
     End Sub
@@ -279,16 +279,14 @@ Partial Public Class Form1
     Private Function c_Eval(ByVal arg As String) As String
         Try
             ' A failure in either the evaluation or the conversion to String returns "ERR".
-            Return CType(Script.eval(arg), String)
+            Return Script.eval(arg)
         Catch ex As Exception
             Return "ERR"
         End Try
     End Function
 
     Private Sub RichTextBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles RichTextBox1.DragEnter
-        Dim info As Object
-        info = e.Data.GetDataPresent(DataFormats.FileDrop)
-        If CBool(info) Then
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.All
         Else
             e.Effect = DragDropEffects.None

@@ -24,7 +24,6 @@ Partial Public Class Form1
             If Not browser.Url Is Nothing Then
                 t_Url = browser.Url.AbsoluteUri
             End If
-            Dim e = _regx(browser)
             If Not browser.Url Is Nothing Then
                 W_AdressBar.Text = browser.Url.AbsoluteUri
             End If
@@ -396,10 +395,8 @@ Partial Public Class Form1
             Dim frmp = New FrmPwdSave
             If frmp.ShowDialog = DialogResult.OK Then
                 If sav.var_exists(Smenu_sel.Name) Then
-                    Dim i_on_drive = 0
-                    Dim xpath, ext As String
+                    Dim xpath As String
                     xpath = sav.var_get(Smenu_sel.Name)
-                    ext = Mid(xpath, Len(xpath) - 2).ToLower
                     xpath = IO.Path.GetFileName(xpath)
                     Dim text = RichTextBox1.Rtf
                     Dim _password = frmp._password
@@ -481,10 +478,8 @@ Partial Public Class Form1
             End If
         Else
             If sav.var_exists(Smenu_sel.Name) Then
-                Dim i_on_drive = 0
-                Dim xpath, ext As String
+                Dim xpath As String
                 xpath = sav.var_get(Smenu_sel.Name)
-                ext = Mid(xpath, Len(xpath) - 2).ToLower
                 Dim text = RichTextBox1.Rtf
                 Dim Lock = False
                 Dim Ext1 = System.IO.Path.GetExtension(xpath)

@@ -160,7 +160,6 @@ Public Class P_Col_History
         If Value > icount - 1 Then
             Return Me
         Else
-            Dim pos As Integer = 0
             Dim hist As New P_Col_History
             For i As Integer = icount - 1 To 0 Step -1
 

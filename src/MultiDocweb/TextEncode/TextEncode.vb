@@ -74,8 +74,7 @@ Public Class EncodeText
 
     Private Function add(ByVal t As Integer, ByVal p As Integer) As Integer
         If t + p > 255 Then
-            Dim tt = t + p - 255
-            Return tt
+            Return t + p - 255
         Else
             Return t + p
         End If
@@ -158,22 +157,18 @@ Public Class DecodeText
     End Function
 
     Private Function add(ByVal t As Integer, ByVal p As Integer) As Integer
-        Dim tn, tp, tt As Integer
+        Dim tt As Integer
         If t - p < 1 Then
             tt = 255 + (t - p)
             If tt < 255 And tt > 1 Then
-                tn = tt
-                Return tn
+                Return tt
             ElseIf tt > 255 Then
-                tt = tt - 255
-                tn = tt
-                Return tn
+                Return tt - 255
             Else
 
             End If
         Else
-            tp = t - p
-            Return tp
+            Return t - p
         End If
     End Function
 
