@@ -393,22 +393,21 @@ Partial Public Class Form1
         ' the previous one (s) is reloaded at the end.
         s_el(Smenu_sel.Name)
         If sav.var_exists(Smenu_sel.Name) Then
-            Dim l As Integer = 0
+            Dim l As RichTextBoxStreamType = RichTextBoxStreamType.RichText
             Dim text As String = sav.var_get(Smenu_sel.Name)
-            ' The last three characters of the path pick the format: 0 is RichText, 1 PlainText
-            ' and 4 UnicodePlainText of RichTextBoxStreamType; any other ending is written as
-            ' Unicode plain text. Paths ending in 1sf or 2sf go to save_encrypted.
+            ' The last three characters of the path pick the format; any other ending is written
+            ' as Unicode plain text. Paths ending in 1sf or 2sf go to save_encrypted.
             Select Case Mid(text, Len(text) - 2).ToLower
                 Case "txt", "ini"
-                    l = 1
+                    l = RichTextBoxStreamType.PlainText
                 Case "rtf", "doc"
-                    l = 0
+                    l = RichTextBoxStreamType.RichText
                 Case "1sf", "2sf"
                     save_encrypted(False)
                     s_el(s)
                     Exit Sub
                 Case Else
-                    l = 4
+                    l = RichTextBoxStreamType.UnicodePlainText
             End Select
             RichTextBox1.SaveFile(text, l)
             s_mod(Smenu_sel.Name, False)
@@ -417,9 +416,9 @@ Partial Public Class Form1
             Save1.FileName = Replace(Smenu_sel.Text, "*", "")
             If Save1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' Filter index 1 saves rich text, 2 and 4 plain text, 3 Unicode plain text.
-                Dim l As Integer = Save1.FilterIndex - 1
-                If Save1.FilterIndex = 3 Then l = 4
-                If Save1.FilterIndex = 4 Then l = 1
+                Dim l As RichTextBoxStreamType = Save1.FilterIndex - 1
+                If Save1.FilterIndex = 3 Then l = RichTextBoxStreamType.UnicodePlainText
+                If Save1.FilterIndex = 4 Then l = RichTextBoxStreamType.PlainText
                 s_mod(Smenu_sel.Name, False)
                 sav.var_add(Smenu_sel.Name, Save1.FileName)
                 Smenu_sel.Text = g_name(Save1.FileName)
@@ -433,28 +432,28 @@ Partial Public Class Form1
         Dim s As String = curent
         s_el(name)
         If sav.var_exists(name) Then
-            Dim l As Integer = 0
+            Dim l As RichTextBoxStreamType = RichTextBoxStreamType.RichText
             Dim tx As String = sav.var_get(name)
             Select Case Mid(tx, Len(tx) - 2).ToLower
                 Case "txt", "ini"
-                    l = 1
+                    l = RichTextBoxStreamType.PlainText
                 Case "rtf", "doc"
-                    l = 0
+                    l = RichTextBoxStreamType.RichText
                 Case "1sf", "2sf"
                     save_encrypted(False)
                     s_el(s)
                     Exit Sub
                 Case Else
-                    l = 4
+                    l = RichTextBoxStreamType.UnicodePlainText
             End Select
             RichTextBox1.SaveFile(tx, l)
             s_mod(name, False)
         Else
             Save1.FileName = Replace(text, "*", "")
             If Save1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                Dim l As Integer = Save1.FilterIndex - 1
-                If Save1.FilterIndex = 3 Then l = 4
-                If Save1.FilterIndex = 4 Then l = 1
+                Dim l As RichTextBoxStreamType = Save1.FilterIndex - 1
+                If Save1.FilterIndex = 3 Then l = RichTextBoxStreamType.UnicodePlainText
+                If Save1.FilterIndex = 4 Then l = RichTextBoxStreamType.PlainText
                 s_mod(name, False)
                 sav.var_add(name, Save1.FileName)
                 ' s_el(name) above has set Smenu_sel to this document's button, so the rename

@@ -19,7 +19,7 @@ Partial Public Class Form1
                 Dim dr As New StreamReader(file)
                 ' The password is asked for before anything is decoded, and the tab from s_new
                 ' already exists at this point.
-                Dim pass As String = InputBox("This file is protected by a password" + Chr(13) + Chr(10) + _
+                Dim pass As String = InputBox("This file is protected by a password" + vbCrLf + _
                               "Please enter the corect password", "Need password to continue")
                 Dim buf As String = dr.ReadToEnd
                 dr.Close()

@@ -485,8 +485,8 @@ Partial Public Class Form1
             OnTopToolStripMenuItem.Checked = True
             OnTopToolStripMenuItem_Click(Nothing, Nothing)
         End If
-        If My.Settings.option_TextMode = 1 Then CodeWithToolStripMenuItem_Click(Nothing, Nothing)
-        If My.Settings.option_TextMode = 2 Then HtmlToolStripMenuItem_Click(Nothing, Nothing)
+        If My.Settings.option_TextMode = Text_type_enum.code Then CodeWithToolStripMenuItem_Click(Nothing, Nothing)
+        If My.Settings.option_TextMode = Text_type_enum.html Then HtmlToolStripMenuItem_Click(Nothing, Nothing)
         If My.Settings.option_web_allowpopup = True Then
             AlowPopupToolStripMenuItem_Click(Nothing, Nothing)
         End If

@@ -568,7 +568,7 @@ Partial Public Class Form1
     End Function
     Private Sub W_AdressBar_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles W_AdressBar.TextChanged
         ' This one address is shown in the bar as the site root instead.
-        If W_AdressBar.Text = "http://www.software.example/a/multidoc.html" Then
+        If W_AdressBar.Text = HOMEPAGE Then
             W_AdressBar.Text = "http://www.software.example/"
         End If
     End Sub

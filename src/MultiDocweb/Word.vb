@@ -39,8 +39,8 @@ Public Class Word
             x.SubItems.Add(Z(i))
             ListView1.Items.Add(x)
         Next i
-        S = Split(Replace(txt, Chr(10), Chr(32)), Chr(32))
-        C = Split(txt, Chr(10))
+        S = Split(Replace(txt, vbLf, Chr(32)), Chr(32))
+        C = Split(txt, vbLf)
 
 
         Dim word As Integer ' world count
