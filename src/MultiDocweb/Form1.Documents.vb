@@ -387,53 +387,19 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Save12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Save12.Click
-
-        Dim s As String = curent
-        ' SaveFile writes whatever the editor holds, so the target document is loaded first and
-        ' the previous one (s) is reloaded at the end.
-        s_el(Smenu_sel.Name)
-        If sav.var_exists(Smenu_sel.Name) Then
-            Dim l As RichTextBoxStreamType = RichTextBoxStreamType.RichText
-            Dim text As String = sav.var_get(Smenu_sel.Name)
-            ' The last three characters of the path pick the format; any other ending is written
-            ' as Unicode plain text. Paths ending in 1sf or 2sf go to save_encrypted.
-            Select Case Mid(text, Len(text) - 2).ToLower
-                Case "txt", "ini"
-                    l = RichTextBoxStreamType.PlainText
-                Case "rtf", "doc"
-                    l = RichTextBoxStreamType.RichText
-                Case "1sf", "2sf"
-                    save_encrypted(False)
-                    s_el(s)
-                    Exit Sub
-                Case Else
-                    l = RichTextBoxStreamType.UnicodePlainText
-            End Select
-            RichTextBox1.SaveFile(text, l)
-            s_mod(Smenu_sel.Name, False)
-        Else
-            ' The trailing "*" modified marker is removed from the suggested file name.
-            Save1.FileName = Replace(Smenu_sel.Text, "*", "")
-            If Save1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' Filter index 1 saves rich text, 2 and 4 plain text, 3 Unicode plain text.
-                Dim l As RichTextBoxStreamType = Save1.FilterIndex - 1
-                If Save1.FilterIndex = 3 Then l = RichTextBoxStreamType.UnicodePlainText
-                If Save1.FilterIndex = 4 Then l = RichTextBoxStreamType.PlainText
-                s_mod(Smenu_sel.Name, False)
-                sav.var_add(Smenu_sel.Name, Save1.FileName)
-                Smenu_sel.Text = g_name(Save1.FileName)
-                RichTextBox1.SaveFile(Save1.FileName, l)
-            End If
-        End If
-        s_el(s)
+        save(Smenu_sel.Name, Smenu_sel.Text)
     End Sub
 
     Public Sub save(ByVal name As String, ByVal text As String)
         Dim s As String = curent
+        ' SaveFile writes whatever the editor holds, so the target document is loaded first and
+        ' the previous one (s) is reloaded at the end.
         s_el(name)
         If sav.var_exists(name) Then
             Dim l As RichTextBoxStreamType = RichTextBoxStreamType.RichText
             Dim tx As String = sav.var_get(name)
+            ' The last three characters of the path pick the format; any other ending is written
+            ' as Unicode plain text. Paths ending in 1sf or 2sf go to save_encrypted.
             Select Case Mid(tx, Len(tx) - 2).ToLower
                 Case "txt", "ini"
                     l = RichTextBoxStreamType.PlainText
@@ -449,8 +415,10 @@ Partial Public Class Form1
             RichTextBox1.SaveFile(tx, l)
             s_mod(name, False)
         Else
+            ' The trailing "*" modified marker is removed from the suggested file name.
             Save1.FileName = Replace(text, "*", "")
             If Save1.ShowDialog = Windows.Forms.DialogResult.OK Then
+                ' Filter index 1 saves rich text, 2 and 4 plain text, 3 Unicode plain text.
                 Dim l As RichTextBoxStreamType = Save1.FilterIndex - 1
                 If Save1.FilterIndex = 3 Then l = RichTextBoxStreamType.UnicodePlainText
                 If Save1.FilterIndex = 4 Then l = RichTextBoxStreamType.PlainText
