@@ -417,14 +417,14 @@ Partial Public Class Form1
     Private Sub web_StatusChange(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Status text and progress are shown only in html mode or split style, and only for the
         ' current browser.
-        If (M_mode = D_Action.html) Or (M_Style = D_style.split) Then
+        If (M_mode = D_Action.html) Or (style = D_style.split) Then
             If W_curent Is sender Then
                 Status1.Text = W_curent.StatusText
             End If
         End If
     End Sub
     Private Sub web_progress(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserProgressChangedEventArgs)
-        If (M_mode = D_Action.html) Or (M_Style = D_style.split) Then
+        If (M_mode = D_Action.html) Or (style = D_style.split) Then
             If sender Is W_curent Then
                 ' The progress values are Long and are narrowed with CInt for the
                 ' ToolStripProgressBar; -1 (done) and values past the maximum are kept in range.

@@ -331,9 +331,13 @@ Public Class WebTests
                 Assert.Equal({False, True}, {sc.Panel1Collapsed, sc.Panel2Collapsed})
                 f.ToolStripButton4.PerformClick()
                 Assert.Equal({True, False}, {sc.Panel1Collapsed, sc.Panel2Collapsed})
+                f.T_Switch(Form1.D_Action.text) ' as opening a text file does
                 f.SplitScreenToolStripMenuItem.PerformClick()
                 f.ToolStripButton5.PerformClick()
                 Assert.Equal({False, False}, {sc.Panel1Collapsed, sc.Panel2Collapsed})
+                ' Beside the text, in text mode, the web side's load still moves the progress bar.
+                Run(f, "web_progress", Cur(f), New WebBrowserProgressChangedEventArgs(50, 100))
+                Assert.Equal(50, f.ProgressBar1.Value)
                 f.OneAtTimeToolStripMenuItem.PerformClick()
                 Assert.Equal({True, False}, {sc.Panel1Collapsed, sc.Panel2Collapsed})
                 f.OnTopToolStripMenuItem.PerformClick()
